@@ -1,0 +1,14 @@
+Imports System.io
+Imports System.Data.OleDb
+Imports System.Threading
+Imports System.Timers
+
+Namespace Bible
+Partial Public Class frmBible
+    Inherits System.Windows.Forms.Form
+#Region " Windows Form Designer generated code "
+
+#End Region
+
+End Class
+End Namespace

@@ -1,0 +1,10 @@
+Namespace Bible
+Partial Public Class frmBible
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+#End Region
+
+End Class
+End Namespace
