@@ -64,7 +64,7 @@ Module Main
     ''' returns.
     ''' </summary>
     <STAThread()> _
-    Public Sub d()
+    Public Sub Main()
         gApp = New frmBible
         gApp.ShowDialog()
     End Sub

@@ -226,5 +226,37 @@ Public Class frmAbout
     Private Sub lblBug_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblBug.Click
 
     End Sub
+    ''' <summary>
+    ''' Fills the Info tab: the fixed facts of this machine, then the changing ones.
+    ''' </summary>
+    Private Sub GetInfo()
+        lblI_OSVersion.Text = "OS Version : " & Environment.OSVersion.ToString
+        lblI_Machine.Text = "Machine Name : " & Environment.MachineName
+        lblI_Domain.Text = "Domain Name : " & Environment.UserDomainName
+        lblI_User.Text = "User Name : " & Environment.UserName
+        lblI_SysDir.Text = "System Directory : " & Environment.SystemDirectory
+        lblI_Net.Text = ".Net Framework : " & Environment.Version.ToString
+        GetDispInfo()
+        GetRunTime()
+    End Sub
+
+    ''' <summary>
+    ''' The values that change while the Info tab is shown: date and time, directory and memory.
+    ''' </summary>
+    Private Sub GetDispInfo()
+        lblI_Today.Text = "Today : " & Format(Now, "dddd, dd MMMM, yyyy hh:mm:ss tt")
+        lblI_CurDir.Text = "Current Directory : " & Environment.CurrentDirectory
+        lblI_Mem.Text = "Memory used by this program : " & Format(Environment.WorkingSet / 1024, "#,##0") & " KB"
+    End Sub
+
+    ''' <summary>
+    ''' How long the system and this program have been running, as hours:minutes:seconds.
+    ''' </summary>
+    Private Sub GetRunTime()
+        Dim tsSystem As TimeSpan = TimeSpan.FromMilliseconds(Environment.TickCount And Integer.MaxValue)
+        Dim tsApp As TimeSpan = Now.Subtract(Process.GetCurrentProcess.StartTime)
+        lblI_SysTime.Text = "System Runtime : " & Fix(tsSystem.TotalHours) & ":" & Format(tsSystem.Minutes, "00") & ":" & Format(tsSystem.Seconds, "00")
+        lblI_AppTime.Text = "Application Runtime : " & Fix(tsApp.TotalHours) & ":" & Format(tsApp.Minutes, "00") & ":" & Format(tsApp.Seconds, "00")
+    End Sub
 End Class
 End Namespace

@@ -12,7 +12,17 @@ Partial Public Class frmBible
     Inherits System.Windows.Forms.Form
 
 #Region " Variables "
-
+    ' gBible values.
+    Private Const gcintEnglish As Byte = 1
+    Private Const gcintTamil As Byte = 2
+    Private Const gcintCompare As Byte = 3
+    ' Positions in the zoom list that FillZoom builds.
+    Private Const gcintFiftyPercent As Integer = 0
+    Private Const gcintSeventyFivePercent As Integer = 1
+    Private Const gcintHundredPercent As Integer = 2
+    Private Const gcintOneTwentyFivePercent As Integer = 3
+    Private Const gcintOneFiftyPercent As Integer = 4
+    Private Const gcintTwoHundredPercent As Integer = 5
 #End Region
 
 #Region " Form Methods "

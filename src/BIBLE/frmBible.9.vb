@@ -409,6 +409,29 @@ Partial Public Class frmBible
 
     End Function
 
+    ''' <summary>
+    ''' Selects the word under the mouse in the reader and puts it into status bar panel 0. Words end
+    ''' at white space; in English also at punctuation.
+    ''' </summary>
+    Private Sub SelectText(ByVal e As MouseEventArgs)
+        Dim strText As String = rtfChapter.Text
+        Dim intStart As Integer = rtfChapter.GetCharIndexFromPosition(New Point(e.X, e.Y))
+        Dim intEnd As Integer = intStart
+        Do While intStart > 0 AndAlso Not IsWordEnd(strText(intStart - 1))
+            intStart -= 1
+        Loop
+        Do While intEnd < strText.Length AndAlso Not IsWordEnd(strText(intEnd))
+            intEnd += 1
+        Loop
+        rtfChapter.Select(intStart, intEnd - intStart)
+        sbrMain.Panels(0).Text = rtfChapter.SelectedText
+    End Sub
+
+    Private Function IsWordEnd(ByVal chrChar As Char) As Boolean
+        If Char.IsWhiteSpace(chrChar) Then Return True
+        Return gBible = gcintEnglish AndAlso Not (Char.IsLetterOrDigit(chrChar) OrElse chrChar = "'"c)
+    End Function
+
     Private Sub pbLogo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbLogo.Click
 
     End Sub
