@@ -85,7 +85,7 @@ Partial Public Class frmBible
             End If
             ' The empty first color entry makes the first GetRTFColor result \cf1 for verse
             ' numbers and the second \cf2 for verse text.
-            strHead = "{\rtf1\ansi\ansicpg1252\deff0\deflang1033\deflangfe1033{\fonttbl" & strFonts & "}{\colortbl; " & strFontStart & strFontEnd & "}\viewkind4\uc1\pard"
+            strHead = "{\rtf1\ansi\ansicpg1252\deff0\deflang1033\deflangfe1033{\fonttbl" & strFonts & "}{\colortbl;" & strFontStart & strFontEnd & "}\viewkind4\uc1\pard"
             ' Units are twips. \fi-300\li360 gives a hanging indent: the first line starts at 60
             ' and wrapped lines at 360. Layouts 3, 4, 8 and 9 use a small plain indent.
             Select Case gChapterLook
@@ -165,7 +165,7 @@ Partial Public Class frmBible
                 & "{\f1\froman\fprq2\fcharset0 Sitka Display}" _
                 & "{\f2\fswiss\fcharset0 Sitka Display;}" _
                 & "{\f3\froman\fprq2\fcharset0 Times New Roman;}" _
-                & "}{\colortbl; " _
+                & "}{\colortbl;" _
                 & GetRTFColor(gTamilNumberColor) _
                 & GetRTFColor(gTamilForeColor) _
                 & GetRTFColor(gEnglishForeColor) _

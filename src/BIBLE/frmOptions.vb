@@ -536,7 +536,7 @@ Public Class frmOptions
            "{\f0\fnil\fprq2\fcharset0 " & mstrTamilFont & ";}" & _
            "{\f1\froman\fprq2\fcharset0 " & mstrEnglishFont & ";}" & _
            "{\f2\fswiss\fcharset0 Arial;}{\f3\froman\fprq2\fcharset0 Times New Roman;}}" & _
-           "{\colortbl; " & Main.GetRTFColor(mclrTamilNumberColor) & Main.GetRTFColor(mclrTamilForeColor) & Main.GetRTFColor(mclrEnglishForeColor) & "}" & _
+           "{\colortbl;" & Main.GetRTFColor(mclrTamilNumberColor) & Main.GetRTFColor(mclrTamilForeColor) & Main.GetRTFColor(mclrEnglishForeColor) & "}" & _
            "\viewkind4\uc1\pard"
         ' \fi and \li are in twips. The value -300 with 360 gives a hanging indent: the first line
         ' starts at 60 twips (360 - 300) and wrapped lines align at 360. Styles 3, 4, 8 and 9 put

@@ -294,7 +294,7 @@ Public Class frmSearch
             ' Color table order: 1 number color, 2 text color, 3 dark grey (27,27,27), 4 yellow.
             ' \cf1 draws the location, \cf2 the verse, and \cf3 with \highlight4 the matches. Each
             ' GetRTFColor result must be one complete entry, or these indices shift.
-            strRTF = strRTF & "}{\colortbl; " & strNumberColor & strForeColor & "\red27\green27\blue27;\red245\green250\blue55;}" _
+            strRTF = strRTF & "}{\colortbl;" & strNumberColor & strForeColor & "\red27\green27\blue27;\red245\green250\blue55;}" _
                     & "\viewkind4\uc1\pard\li100\adjustright\sb50\sl230\fs" & bytSize & "\cf1\f0 " & FixStr(lvwResult.SelectedItems(0).Text) & " \cf2\f0"
 
             strFind.Append(FixStr(lvwResult.SelectedItems(0).SubItems(1).Text))
