@@ -1,12 +1,22 @@
 Public Class ReaderTests
     <Fact>
-    Public Sub StartLoadsTreeAndOpensProverbsChapterOfToday()
+    Public Sub StartOpensProverbsChapterOfTodayAndCloseAsksFirst()
         TestProgram.Start()
         Ui.Run(Sub()
-                   Assert.Equal(39, gApp.tvwChapter.Nodes(0).Nodes.Count)
-                   Assert.Equal(27, gApp.tvwChapter.Nodes(1).Nodes.Count)
+                   Dim fBible As New frmBible
+                   fBible.Show()
+                   Assert.Equal(39, fBible.tvwChapter.Nodes(0).Nodes.Count)
+                   Assert.Equal(27, fBible.tvwChapter.Nodes(1).Nodes.Count)
+                   Assert.Equal("20:" & Now.Day, CStr(fBible.tvwChapter.SelectedNode.Tag))
+                   Assert.Equal("Proverbs-" & Now.Day & ":1", fBible.sbrMain.Panels(1).Text)
+                   Ui.Answer(DialogResult.Cancel)
+                   fBible.mnuFile_Exit.PerformClick()
+                   Assert.False(fBible.IsDisposed)
+                   Ui.Answer(DialogResult.OK)
+                   fBible.Close()
+                   Assert.True(fBible.IsDisposed)
                End Sub)
-        Assert.Contains("Proverbs-" & Now.Day & ":", Ui.Get(Function() gApp.sbrMain.Panels(1).Text))
+        Assert.Contains(Ui.Asked, Function(q) q.Contains("Application Running Time: 00:00:0"))
     End Sub
 
     <Fact>

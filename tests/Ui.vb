@@ -67,11 +67,16 @@ Public Module Ui
     Private Sub AnswerOpenBox(ByVal sender As Object, ByVal e As EventArgs)
         SyncLock mlstWhenOpen
             For Each frm As Form In Application.OpenForms
+                If Environment.GetEnvironmentVariable("UI_DEBUG") <> "" Then Console.Error.WriteLine("open: " & frm.GetType().FullName & " " & frm.Visible)
                 Dim intAt As Integer = mlstWhenOpen.FindIndex(Function(p) p.Key = frm.GetType().Name)
                 If intAt >= 0 AndAlso frm.Visible Then
                     Dim action As Action(Of Form) = mlstWhenOpen(intAt).Value
                     mlstWhenOpen.RemoveAt(intAt)
-                    action(frm)
+                    Try
+                        action(frm)
+                    Catch ex As Exception
+                        Console.Error.WriteLine("while " & frm.Text & " was open: " & ex.ToString())
+                    End Try
                     Exit Sub
                 End If
             Next
@@ -80,7 +85,8 @@ Public Module Ui
             If frm.GetType().Name = "MessageBoxForm" AndAlso frm.Visible Then
                 SyncLock mqueAnswers
                     Dim r As DialogResult = If(mqueAnswers.Count > 0, mqueAnswers.Dequeue(), DialogResult.OK)
-                    Asked.Add(frm.Text & ": " & String.Join(" ", From c As Control In frm.Controls Select c.Text))
+                    Asked.Add(frm.Text & ": " & CStr(Field(frm, "msgbox_text")))
+                    Console.Error.WriteLine("message box: " & Asked(Asked.Count - 1))
                     frm.DialogResult = r
                 End SyncLock
                 Exit For
@@ -96,6 +102,17 @@ Public Module Ui
     ''' <summary>Calls one of a form's private members by name.</summary>
     Public Function Invoke(ByVal target As Object, ByVal method As String, ParamArray ByVal args() As Object) As Object
         Return target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, args)
+    End Function
+
+    ''' <summary>A private field of a dialog, such as the controls of Mono's common dialogs.</summary>
+    Public Function Field(ByVal target As Object, ByVal name As String) As Object
+        Dim t As Type = target.GetType()
+        Do Until t Is Nothing
+            Dim fld As FieldInfo = t.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+            If fld IsNot Nothing Then Return fld.GetValue(target)
+            t = t.BaseType
+        Loop
+        Throw New MissingFieldException(target.GetType().Name, name)
     End Function
 
     ''' <summary>The open form of this type, or Nothing.</summary>
