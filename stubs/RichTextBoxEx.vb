@@ -1,6 +1,7 @@
 ' Stand-in for the outside RTBExVB.RichTextBoxEx control, which is not available here. It is a
-' RichTextBox with only the two printing members the program calls: FormatRange lays the text out
-' page by page on a print Graphics, and FormatRangeDone ends the print job.
+' RichTextBox with the two printing members the program calls: FormatRange lays the text out page
+' by page on a print Graphics, and FormatRangeDone ends the print job. Its Find selects the match,
+' as Windows' RichTextBox does and Mono's does not, so Find and Find Next show what they found.
 Imports System.Drawing.Printing
 
 Namespace RTBExVB
@@ -64,6 +65,12 @@ Public Class RichTextBoxEx
     Public Sub FormatRangeDone()
         mstrJobText = Nothing
     End Sub
+
+    Public Overloads Function Find(ByVal str As String, ByVal start As Integer, ByVal options As RichTextBoxFinds) As Integer
+        Dim intAt As Integer = MyBase.Find(str, start, options)
+        If intAt > -1 AndAlso (options And RichTextBoxFinds.NoHighlight) = 0 Then [Select](intAt, str.Length)
+        Return intAt
+    End Function
 
     ' The selection moves while pages are laid out; the form does not hear of it.
     Protected Overrides Sub OnSelectionChanged(ByVal e As EventArgs)

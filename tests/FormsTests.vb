@@ -5,6 +5,7 @@ Public Class FormsTests
         TestProgram.Start()
         Ui.Run(Sub()
                    For Each frm As Form In New Form() {New frmBible, New frmAbout, New frmFind, New frmKeyboard, New frmOptions, New frmSearch, New frmSplash, New frmVerse, New frmVerseList}
+                       Assert.Equal(frm.GetType().Name, frm.Name)
                        frm.Dispose()
                    Next
                End Sub)

@@ -31,4 +31,86 @@ Public Class ReaderTests
         Assert.Contains("A teacher of the law", ReaderText())
         TestProgram.SetBible(Function() gApp.miBibles_Tamil)
     End Sub
+    <Fact>
+    Public Sub MenuAndToolbarMoveBetweenChaptersAndBooks()
+        TestProgram.OpenChapter("20:15")
+        Ui.Run(Sub() gApp.mnuBible_NextChapter.PerformClick())
+        Assert.Equal("20:16", SelectedTag())
+        Ui.Run(Sub() Ui.Raise(gApp.tbrMain, "OnButtonClick", New ToolBarButtonClickEventArgs(gApp.btnPreviousChapter)))
+        Assert.Equal("20:15", SelectedTag())
+        Ui.Run(Sub() gApp.mnuBible_NextBook.PerformClick())
+        Assert.Equal("21:1", SelectedTag())
+        Ui.Run(Sub() Ui.Raise(gApp.tbrMain, "OnButtonClick", New ToolBarButtonClickEventArgs(gApp.btnPreviousBook)))
+        Assert.Equal("20:1", SelectedTag())
+        Ui.Run(Sub() gApp.mnuBible_PreviousChapter.PerformClick())
+        Assert.Equal("19:150", SelectedTag())
+        Assert.Equal("Psalms-150:1", Ui.Get(Function() gApp.sbrMain.Panels(1).Text))
+    End Sub
+
+    <Fact>
+    Public Sub NavigationCrossesAndStopsAtTheEndsOfTheTestaments()
+        TestProgram.OpenChapter("39:4")
+        Ui.Run(Sub() gApp.mnuBible_NextChapter.PerformClick())
+        Assert.Equal("40:1", SelectedTag())
+        Ui.Run(Sub() gApp.mnuBible_PreviousChapter.PerformClick())
+        Assert.Equal("39:4", SelectedTag())
+        Ui.Run(Sub() gApp.mnuBible_NextBook.PerformClick())
+        Assert.Equal("40:1", SelectedTag())
+        Ui.Run(Sub() gApp.mnuBible_PreviousBook.PerformClick())
+        Assert.Equal("39:1", SelectedTag())
+        TestProgram.OpenChapter("66:22")
+        Ui.Run(Sub() gApp.mnuBible_NextChapter.PerformClick())
+        Assert.Equal("66:22", SelectedTag())
+        TestProgram.OpenChapter("1:1")
+        Ui.Run(Sub() gApp.mnuBible_PreviousBook.PerformClick())
+        Assert.Equal("1:1", SelectedTag())
+    End Sub
+
+    <Fact>
+    Public Sub ZoomComboSetsTheReadersZoom()
+        TestProgram.OpenChapter("20:2")
+        Ui.Run(Sub()
+                   gApp.cbZoom.SelectedIndex = 0
+                   Assert.Equal(0.5F, gApp.rtfChapter.ZoomFactor)
+                   gApp.cbZoom.SelectedIndex = 4
+                   Assert.Equal(1.5F, gApp.rtfChapter.ZoomFactor)
+                   gApp.cbZoom.SelectedIndex = 2
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ViewMenuHidesTheTreeAndFoldsIt()
+        TestProgram.OpenChapter("20:2")
+        Ui.Run(Sub()
+                   gApp.mnuView_BooksAndChapters.PerformClick()
+                   Assert.False(gApp.tvwChapter.Visible)
+                   Assert.Equal(15, gApp.rtfChapter.Left)
+                   gApp.mnuView_BooksAndChapters.PerformClick()
+                   Assert.True(gApp.tvwChapter.Visible)
+                   Assert.Equal(gApp.tvwChapter.Width + 15, gApp.rtfChapter.Left)
+                   gApp.mnuView_CollapseAll.PerformClick()
+                   Assert.False(gApp.tvwChapter.Nodes(0).IsExpanded)
+                   gApp.mnuView_ExpandSelected.PerformClick()
+                   gApp.mnuView_ExpandAll.PerformClick()
+                   Assert.True(gApp.tvwChapter.Nodes(1).Nodes(26).IsExpanded)
+                   gApp.mnuView_CollapseSelected.PerformClick()
+                   Assert.False(gApp.tvwChapter.SelectedNode.IsExpanded)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TimerShowsClockDateAndRunningTimeOrTheProgressBar()
+        TestProgram.Start()
+        Ui.Run(Sub()
+                   Ui.Invoke(gApp, "tmrBible_Tick", gApp.tmrBible, EventArgs.Empty)
+                   Assert.Matches("^\d\d:\d\d:\d\d$", gApp.sbrMain.Panels(2).Text)
+                   Assert.Equal(Format(Now, "dd-MMM-yyyy"), gApp.sbrMain.Panels(3).Text.Substring(0, 11))
+                   gApp.Status(True)
+                   Assert.True(gApp.pbStatus.Visible)
+                   Ui.Invoke(gApp, "tmrBible_Tick", gApp.tmrBible, EventArgs.Empty)
+                   Assert.Equal(20, gApp.pbStatus.Value)
+                   gApp.Status(False)
+                   Assert.False(gApp.pbStatus.Visible)
+               End Sub)
+    End Sub
 End Class

@@ -64,7 +64,22 @@ Public Module Ui
         End SyncLock
     End Sub
 
+    Private mmnuShown As Menu
+    Private mactMenuShown As Action
+
+    ''' <summary>Runs the action once the context menu pops up (Mono's popup is modal), then closes it.</summary>
+    Public Sub WhenMenuShown(ByVal menu As Menu, ByVal action As Action)
+        mmnuShown = menu
+        mactMenuShown = action
+    End Sub
+
     Private Sub AnswerOpenBox(ByVal sender As Object, ByVal e As EventArgs)
+        If mmnuShown IsNot Nothing AndAlso Field(mmnuShown, "tracker") IsNot Nothing Then
+            Dim objTracker As Object = Field(mmnuShown, "tracker")
+            mmnuShown = Nothing
+            mactMenuShown()
+            objTracker.GetType().GetMethod("Deactivate", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(objTracker, Nothing)
+        End If
         SyncLock mlstWhenOpen
             For Each frm As Form In Application.OpenForms
                 If Environment.GetEnvironmentVariable("UI_DEBUG") <> "" Then Console.Error.WriteLine("open: " & frm.GetType().FullName & " " & frm.Visible)

@@ -1,4 +1,5 @@
 Namespace Bible
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmFind
     Inherits System.Windows.Forms.Form
 
