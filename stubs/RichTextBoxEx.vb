@@ -1,7 +1,8 @@
 ' Stand-in for the outside RTBExVB.RichTextBoxEx control, which is not available here. It is a
 ' RichTextBox with the two printing members the program calls: FormatRange lays the text out page
 ' by page on a print Graphics, and FormatRangeDone ends the print job. Its Find selects the match,
-' as Windows' RichTextBox does and Mono's does not, so Find and Find Next show what they found.
+' as Windows' RichTextBox does and Mono's does not, so Find and Find Next show what they found, and
+' finds nothing for an empty string, where Mono's fails.
 Imports System.Drawing.Printing
 
 Namespace RTBExVB
@@ -67,6 +68,7 @@ Public Class RichTextBoxEx
     End Sub
 
     Public Overloads Function Find(ByVal str As String, ByVal start As Integer, ByVal options As RichTextBoxFinds) As Integer
+        If str = "" Then Return -1
         Dim intAt As Integer = MyBase.Find(str, start, options)
         If intAt > -1 AndAlso (options And RichTextBoxFinds.NoHighlight) = 0 Then [Select](intAt, str.Length)
         Return intAt

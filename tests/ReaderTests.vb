@@ -113,4 +113,34 @@ Public Class ReaderTests
                    Assert.False(gApp.pbStatus.Visible)
                End Sub)
     End Sub
+    ''' <summary>First lines of John 3 in a chapter look and book style, drawn as the reader does.</summary>
+    Private Shared Function Look(ByVal item As Func(Of MenuItem), ByVal bytLook As Byte, ByVal bsStyle As BookStyle) As String()
+        TestProgram.SetBible(item)
+        Ui.Run(Sub()
+                   gChapterLook = bytLook
+                   gBookStyle = bsStyle
+               End Sub)
+        TestProgram.OpenChapter("43:2")
+        TestProgram.OpenChapter("43:3")
+        Dim astrLines() As String = ReaderText().Split(ChrW(10))
+        Ui.Run(Sub()
+                   gChapterLook = 0
+                   gBookStyle = BookStyle.bsShort
+               End Sub)
+        Return astrLines
+    End Function
+
+    <Fact>
+    Public Sub ChapterLooksAndBookStylesShapeTheVerses()
+        Dim english As Func(Of MenuItem) = Function() gApp.miBibles_English
+        Assert.Equal("    1. A teacher of the law came by night with questions.", Look(english, 0, BookStyle.bsShort)(0))
+        Assert.Equal("Joh 3:1 A teacher of the law came by night with questions.", Look(english, 1, BookStyle.bsShort)(0))
+        Assert.Equal("(John 3:1) A teacher of the law came by night with questions.", Look(english, 2, BookStyle.bsLong)(0))
+        Assert.Equal("A teacher of the law came by night with questions.1", Look(english, 3, BookStyle.bsNone)(0))
+        Assert.Equal(New String() {"Joh 3:1", "1. A teacher of the law came by night with questions."}, Look(english, 5, BookStyle.bsShort).Take(2).ToArray())
+        Dim astrCompare() As String = Look(Function() gApp.miBibles_Compare, 0, BookStyle.bsShort)
+        Assert.Equal("1. [Ta] a teacher of the law came by night with questions.", astrCompare(0))
+        Assert.Equal("  A teacher of the law came by night with questions.", astrCompare(1))
+        TestProgram.SetBible(Function() gApp.miBibles_Tamil)
+    End Sub
 End Class
