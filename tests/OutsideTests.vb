@@ -45,7 +45,7 @@ Public Class OutsideTests
     <Fact>
     Public Sub PrintMakesAPdfOnThePrinter()
         TestProgram.OpenChapter("20:6")
-        Dim strPdfDir As String = "/root/PDF"
+        Dim strPdfDir As String = Environment.GetEnvironmentVariable("PDF_DIR")
         Dim intBefore As Integer = If(Directory.Exists(strPdfDir), Directory.GetFiles(strPdfDir, "*.pdf").Length, 0)
         ' Mono's preview dialog leaves the document on its preview controller; a fresh start has
         ' the default one.

@@ -31,6 +31,7 @@ Public Class ReaderTests
         Assert.Contains("A teacher of the law", ReaderText())
         TestProgram.SetBible(Function() gApp.miBibles_Tamil)
     End Sub
+
     <Fact>
     Public Sub MenuAndToolbarMoveBetweenChaptersAndBooks()
         TestProgram.OpenChapter("20:15")
