@@ -103,6 +103,19 @@ Public Class SearchTests
     End Sub
 
     <Fact>
+    Public Sub QuickSearchMenuHidesATamilWordBehindSpaces()
+        TestProgram.SetBible(Function() gApp.miBibles_Tamil)
+        TestProgram.OpenChapter("43:3")
+        Ui.Run(Sub()
+                   Dim strMenu As String = Nothing
+                   Ui.WhenMenuShown(gApp.cmnuChapter, Sub() strMenu = gApp.miQuickSearch.Text)
+                   RightClickOn("teacher")
+                   Assert.Equal("teacher", gApp.sbrMain.Panels(0).Text)
+                   Assert.Equal("&Quick Search: " & Space(7), strMenu)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub QuickSearchInCompareModeFollowsTheTamilFontOfTheWord()
         TestProgram.SetBible(Function() gApp.miBibles_Compare)
         TestProgram.OpenChapter("43:3")
