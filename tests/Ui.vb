@@ -82,7 +82,6 @@ Public Module Ui
         End If
         SyncLock mlstWhenOpen
             For Each frm As Form In Application.OpenForms
-                If Environment.GetEnvironmentVariable("UI_DEBUG") <> "" Then Console.Error.WriteLine("open: " & frm.GetType().FullName & " " & frm.Visible)
                 Dim intAt As Integer = mlstWhenOpen.FindIndex(Function(p) p.Key = frm.GetType().Name)
                 If intAt >= 0 AndAlso frm.Visible Then
                     Dim action As Action(Of Form) = mlstWhenOpen(intAt).Value
