@@ -77,11 +77,8 @@ Public Class SearchTests
         TestProgram.SetBible(Function() gApp.miBibles_English)
         TestProgram.OpenChapter("43:3")
         Ui.Run(Sub()
-                   Dim strMenu As String = Nothing
-                   Ui.WhenMenuShown(gApp.cmnuChapter, Sub() strMenu = gApp.miQuickSearch.Text)
-                   RightClickOn("wind")
+                   Assert.Equal("&Quick Search on: wind", MenuOnRightClick("wind"))
                    Assert.Equal("wind", gApp.sbrMain.Panels(0).Text)
-                   Assert.Equal("&Quick Search on: wind", strMenu)
                    gApp.miQuickSearch_NewTestament.PerformClick()
                    Dim fSearch As frmSearch = Ui.OpenForm(Of frmSearch)()
                    Assert.True(fSearch.rbNewTestament.Checked)
@@ -107,11 +104,8 @@ Public Class SearchTests
         TestProgram.SetBible(Function() gApp.miBibles_Tamil)
         TestProgram.OpenChapter("43:3")
         Ui.Run(Sub()
-                   Dim strMenu As String = Nothing
-                   Ui.WhenMenuShown(gApp.cmnuChapter, Sub() strMenu = gApp.miQuickSearch.Text)
-                   RightClickOn("teacher")
+                   Assert.Equal("&Quick Search: " & Space(7), MenuOnRightClick("teacher"))
                    Assert.Equal("teacher", gApp.sbrMain.Panels(0).Text)
-                   Assert.Equal("&Quick Search: " & Space(7), strMenu)
                End Sub)
     End Sub
 
@@ -120,9 +114,7 @@ Public Class SearchTests
         TestProgram.SetBible(Function() gApp.miBibles_Compare)
         TestProgram.OpenChapter("43:3")
         Ui.Run(Sub()
-                   Dim intAt As Integer = gApp.rtfChapter.Text.IndexOf("[Ta] a teacher") + 7
-                   gApp.rtfChapter.Select(intAt, 0)
-                   Ui.Invoke(gApp, "SelectText", New MouseEventArgs(MouseButtons.Right, 1, gApp.rtfChapter.GetPositionFromCharIndex(intAt).X + 2, gApp.rtfChapter.GetPositionFromCharIndex(intAt).Y + 2, 0))
+                   MenuOnRightClick("teacher")
                    Assert.Equal("Tamil Bible", gApp.rtfChapter.SelectionFont.Name)
                    gApp.miQuickSearch_WholeBible.PerformClick()
                    Dim fSearch As frmSearch = Ui.OpenForm(Of frmSearch)()
@@ -132,6 +124,14 @@ Public Class SearchTests
                End Sub)
         TestProgram.SetBible(Function() gApp.miBibles_Tamil)
     End Sub
+
+    ''' <summary>Right-clicks the text and returns the quick search caption of the menu that pops up.</summary>
+    Private Shared Function MenuOnRightClick(ByVal strText As String) As String
+        Dim strMenu As String = Nothing
+        Ui.WhenMenuShown(gApp.cmnuChapter, Sub() strMenu = gApp.miQuickSearch.Text)
+        RightClickOn(strText)
+        Return strMenu
+    End Function
 
     Private Shared Sub RightClickOn(ByVal strText As String)
         Dim intAt As Integer = gApp.rtfChapter.Text.IndexOf(strText) + 1
