@@ -94,17 +94,20 @@ Public Class OutsideTests
     Public Sub AboutFillsTheInfoTabAndOpensItsLinksOutside()
         TestProgram.Start()
         Dim strUser As String = Nothing
+        Dim strMem As String = Nothing
         Ui.WhenOpen("frmAbout", Sub(frm)
                                     Dim fAbout As frmAbout = DirectCast(frm, frmAbout)
                                     fAbout.tabAbout.SelectedIndex = 4
                                     fAbout.btnSend.PerformClick()
                                     fAbout.tabAbout.SelectedIndex = 5
                                     strUser = fAbout.lblI_User.Text
+                                    strMem = fAbout.lblI_Mem.Text
                                     Ui.Raise(fAbout.llTC_Home, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(fAbout.llTC_Home.Links(0)))
                                     Ui.Raise(fAbout, "OnKeyDown", New KeyEventArgs(Keys.Escape))
                                 End Sub)
         Ui.Run(Sub() gApp.mnuHelp_About.PerformClick())
         Assert.Equal("User Name : " & Environment.UserName, strUser)
+        Assert.Matches("^Memory used by this program : [1-9][0-9,]* KB$", strMem)
         WaitOpened("mailto:feedback@lampstand.example", "https://www.lampstand.example")
     End Sub
 

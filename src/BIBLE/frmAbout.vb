@@ -246,7 +246,7 @@ Public Class frmAbout
     Private Sub GetDispInfo()
         lblI_Today.Text = "Today : " & Format(Now, "dddd, dd MMMM, yyyy hh:mm:ss tt")
         lblI_CurDir.Text = "Current Directory : " & Environment.CurrentDirectory
-        lblI_Mem.Text = "Memory used by this program : " & Format(Environment.WorkingSet / 1024, "#,##0") & " KB"
+        lblI_Mem.Text = "Memory used by this program : " & Format(Process.GetCurrentProcess.WorkingSet64 / 1024, "#,##0") & " KB"
     End Sub
 
     ''' <summary>
