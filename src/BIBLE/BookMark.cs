@@ -136,6 +136,9 @@ namespace Bible
         private void btnAdd_Click(object sender, System.EventArgs e)
         {
             string name = txtName.Text;
+            // A bookmark already stored is neither renamed nor added a second time.
+            if( parent.bookmarks.IndexOf( Mark ) >= 0 )
+                return;
             // A name already in use only gets "*" appended and shown, so the user can press Add
             // again. Adding it would make the bookmarks table throw on the duplicate key.
             if( parent.bookmarks[name] != null )

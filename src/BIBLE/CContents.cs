@@ -156,10 +156,10 @@ namespace Bible
 			        str		= sr.ReadLine();
 			        pos		= Brarevel.String.Split( ",", str );
 			        // Fewer than three offsets counts as no index. Offsets are assigned to entries
-			        // in order, one per entry.
+			        // in order, one per entry; the closing end-of-file offset has no entry.
 			        if( pos.Length >= 3 )
 			        {
-				        for( int i = 0 ; i < pos.Length ; ++i )
+				        for( int i = 0 ; i < pos.Length && i < this.list.Count ; ++i )
 				        {
 					        CContent	item = this[i];
 					        if( item != null )

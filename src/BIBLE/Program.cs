@@ -49,7 +49,14 @@ namespace bible
                     //设置启动动作,确保以管理员身份运行
                     startInfo.Verb = "runas";
                     //如果不是管理员，则启动UAC
-                    Process.Start(startInfo);
+                    try
+                    {
+                        Process.Start(startInfo);
+                    }
+                    catch (System.ComponentModel.Win32Exception)
+                    {
+                        // The user cancelled the elevation prompt.
+                    }
                     //退出
                     System.Windows.Forms.Application.Exit();
                 }

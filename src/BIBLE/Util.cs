@@ -76,17 +76,20 @@ namespace bible
                         // working directory, not the executable's folder. If the working directory
                         // changes, every getter fails to find its file. FileShare.Read lets other
                         // readers open the file at the same time.
-                        FileStream fileStream = new FileStream("data/BiOldT.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        // The cast throws if the file holds a graph whose root is not a Testament.
-                        // That error reaches the same catch as a missing file, so both leave the
-                        // field null. The field is only assigned when deserialization and the cast
-                        // both succeed.
-                        Util._tsOld = (Testament)binaryFormatter.Deserialize(fileStream);
-                        // Close and Dispose are only reached on success. Dispose after Close has
-                        // no further effect on a FileStream.
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/BiOldT.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            // The cast throws if the file holds a graph whose root is not a Testament.
+                            // That error reaches the same catch as a missing file, so both leave the
+                            // field null. The field is only assigned when deserialization and the cast
+                            // both succeed.
+                            Util._tsOld = (Testament)binaryFormatter.Deserialize(fileStream);
+                            // Close and Dispose are only reached on success; the using block closes
+                            // the stream when loading throws. Dispose after Close has no further
+                            // effect on a FileStream.
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -114,11 +117,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/BiNewT.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsNew = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/BiNewT.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsNew = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -140,11 +145,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/boYCUVS.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsOldYCUV = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/boYCUVS.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsOldYCUV = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -165,11 +172,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/bnYCUVS.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsNewYCUV = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/bnYCUVS.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsNewYCUV = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -190,11 +199,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/boNVS.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsOldNVS = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/boNVS.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsOldNVS = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -212,11 +223,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/bnNVS.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsNewNVS = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/bnNVS.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsNewNVS = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -237,11 +250,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/bnCSV.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsNewCSV = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/bnCSV.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsNewCSV = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -263,11 +278,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/boNET.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsOldNET = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/boNET.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsOldNET = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -285,11 +302,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/bnNET.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsNewNET = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/bnNET.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsNewNET = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -307,11 +326,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/boCNET.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsOldCNET = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/boCNET.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsOldCNET = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -329,11 +350,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/bnCNET.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsNewCNET = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/bnCNET.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsNewCNET = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -355,11 +378,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/boLZZ.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsOldLZZ = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/boLZZ.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsOldLZZ = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -377,11 +402,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/bnLZZ.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsNewLZZ = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/bnLZZ.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsNewLZZ = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -402,11 +429,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/boXDYB.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsOldXDYB = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/boXDYB.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsOldXDYB = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -424,11 +453,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/bnXDYB.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsNewXDYB = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/bnXDYB.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsNewXDYB = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -450,11 +481,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/boMLSJ.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsOldMLSJ = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/boMLSJ.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsOldMLSJ = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -472,11 +505,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/bnMLSJ.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsNewMLSJ = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/bnMLSJ.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsNewMLSJ = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -497,11 +532,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/btCJ.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsCJ = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/btCJ.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsCJ = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -522,11 +559,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/boMLSJ_a.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsOldMLSJ_a = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/boMLSJ_a.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsOldMLSJ_a = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -544,11 +583,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/bnMLSJ_a.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsNewMLSJ_a = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/bnMLSJ_a.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsNewMLSJ_a = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -569,11 +610,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/boMRP.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsOldMRP = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/boMRP.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsOldMRP = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -591,11 +634,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/bnMRP.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsNewMRP = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/bnMRP.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsNewMRP = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -617,11 +662,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/boYCUVS_NO.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsOldYCUV_NO = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/boYCUVS_NO.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsOldYCUV_NO = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -639,11 +686,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/bnYCUVS_NO.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsNewYCUV_NO = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/bnYCUVS_NO.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsNewYCUV_NO = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -664,11 +713,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/boLXX.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsOldLXX = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/boLXX.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsOldLXX = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -689,11 +740,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/LxxCJ.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsLXXcj = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/LxxCJ.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsLXXcj = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -714,11 +767,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/LxxCJ_2.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsLXXcj_2 = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/LxxCJ_2.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsLXXcj_2 = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -739,11 +794,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/boXDB.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsOldXDB = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/boXDB.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsOldXDB = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
@@ -761,11 +818,13 @@ namespace bible
                 {
                     try
                     {
-                        FileStream fileStream = new FileStream("data/bnXDB.bil", FileMode.Open, FileAccess.Read, FileShare.Read);
-                        BinaryFormatter binaryFormatter = new BinaryFormatter();
-                        Util._tsNewXDB = (Testament)binaryFormatter.Deserialize(fileStream);
-                        fileStream.Close();
-                        fileStream.Dispose();
+                        using (FileStream fileStream = new FileStream("data/bnXDB.bil", FileMode.Open, FileAccess.Read, FileShare.Read))
+                        {
+                            BinaryFormatter binaryFormatter = new BinaryFormatter();
+                            Util._tsNewXDB = (Testament)binaryFormatter.Deserialize(fileStream);
+                            fileStream.Close();
+                            fileStream.Dispose();
+                        }
                     }
                     catch (Exception)
                     {
