@@ -38,7 +38,7 @@ Public Class EditTests
                    gApp.mnuEdit_Find.PerformClick()
                    fFind = Ui.OpenForm(Of frmFind)()
                    Dim strText As String = gApp.rtfChapter.Text
-                   fFind.cboFind.Text = "cup"
+                   fFind.cboFind.Text = "green"
                    fFind.btnFindAll.PerformClick()
                    Assert.Equal(strText.TrimEnd(), gApp.rtfChapter.Text.TrimEnd())
                    fFind.cboFind.Text = "absent"
@@ -46,5 +46,18 @@ Public Class EditTests
                    fFind.Close()
                End Sub)
         Assert.Contains(Ui.Asked, Function(q) q.EndsWith("Can not find the search string !!!"))
+        TestProgram.OpenChapter("1:1")
+        Ui.Run(Sub()
+                   gApp.mstrFind = "glad"
+                   gApp.mintPos = 0
+                   gApp.mnuEdit_FindNext.PerformClick()
+                   Assert.Equal("glad", gApp.rtfChapter.SelectedText)
+               End Sub)
+        TestProgram.OpenChapter("39:4")
+        Ui.Run(Sub()
+                   gApp.mstrFind = "the"
+                   gApp.mnuEdit_FindNext.PerformClick()
+                   Assert.Equal("the", gApp.rtfChapter.SelectedText)
+               End Sub)
     End Sub
 End Class

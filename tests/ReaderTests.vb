@@ -75,6 +75,9 @@ Public Class ReaderTests
                    Assert.Equal(0.5F, gApp.rtfChapter.ZoomFactor)
                    gApp.cbZoom.SelectedIndex = 4
                    Assert.Equal(1.5F, gApp.rtfChapter.ZoomFactor)
+                   gApp.cbZoom.SelectedIndex = 5
+                   Assert.Equal("175%", gApp.cbZoom.Text)
+                   Assert.Equal(1.75F, gApp.rtfChapter.ZoomFactor)
                    gApp.cbZoom.SelectedIndex = 2
                End Sub)
     End Sub

@@ -67,6 +67,10 @@ Public Class SearchTests
                    gApp.mnuBible_SearchResult_Show.PerformClick()
                    Assert.Equal(intCount, gApp.rtfChapter.Lines.Count(Function(l) l.Contains("river")))
                    Assert.Contains("(Pro ", gApp.rtfChapter.Text)
+                   gApp.mstrSearch = " green"
+                   gApp.mnuBible_SearchResult_Show.PerformClick()
+                   Assert.Contains("green", gApp.rtfChapter.Text)
+                   Assert.DoesNotContain("\", gApp.rtfChapter.Text)
                    gApp.mnuBible_SearchResult_Clear.PerformClick()
                    Assert.Equal(0, gApp.cboResult.Items.Count)
                End Sub)

@@ -142,6 +142,19 @@ Module Main
     End Function
 
     ''' <summary>
+    ''' Replaces each case-sensitive occurrence of strFind in the text of a rich text document with
+    ''' strReplace. Control words, escapes, the font table and {\* } groups stay as they are, so a
+    ''' search for "par" or "red" leaves \par and \red alone.
+    ''' </summary>
+    Public Sub ReplaceRtfText(ByVal sbRtf As System.Text.StringBuilder, ByVal strFind As String, ByVal strReplace As String)
+        Dim strRtf As String = System.Text.RegularExpressions.Regex.Replace(sbRtf.ToString(), _
+            "\{\\(fonttbl(\{[^{}]*\})*|\*[^{}]*)\}|\\('[0-9a-fA-F]{2}|[a-zA-Z]+-?[0-9]*|.)|(?<find>" & System.Text.RegularExpressions.Regex.Escape(strFind) & ")", _
+            Function(m) If(m.Groups("find").Success, strReplace, m.Value))
+        sbRtf.Length = 0
+        sbRtf.Append(strRtf)
+    End Sub
+
+    ''' <summary>
     ''' Builds one colour-table entry and drops alpha. For example, RGB 0,128,192 gives
     ''' \red0\green128\blue192;
     ''' </summary>

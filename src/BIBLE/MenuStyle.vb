@@ -115,7 +115,9 @@ Public Class MenuStyle
                                 ' The grey copy goes first, one px right and two down, so the real
                                 ' icon lies on top of it. The offset (3,4) is the same spot where
                                 ' unselected icons are drawn.
-                                e.Graphics.DrawImage(GetGreyIcon(ico), myRect.X + 2 + 1, myRect.Y + 2 + 2)
+                                Using imgGrey As Image = GetGreyIcon(ico)
+                                    e.Graphics.DrawImage(imgGrey, myRect.X + 2 + 1, myRect.Y + 2 + 2)
+                                End Using
                             End If
                             e.Graphics.DrawImage(ico, myRect.X + 2, myRect.Y + 2)
                         End If
@@ -130,7 +132,9 @@ Public Class MenuStyle
                             If mblnDrawHazyIcons Then
                                 ' Unselected icons sit at (3,4), while a selected one moves to
                                 ' (2,2) above its shadow.
-                                e.Graphics.DrawImage(GetHazyIcon(ico), myRect.X + 3, myRect.Y + 3 + 1)
+                                Using imgHazy As Image = GetHazyIcon(ico)
+                                    e.Graphics.DrawImage(imgHazy, myRect.X + 3, myRect.Y + 3 + 1)
+                                End Using
                             Else
                                 e.Graphics.DrawImage(ico, myRect.X + 3, myRect.Y + 3 + 1)
                             End If
@@ -177,20 +181,22 @@ Public Class MenuStyle
                 ' -> Check if the MenuItem is Enabled
                 If mi.Enabled Then
                     ' -> MenuItem Enabled
+                    Dim brushFore As New SolidBrush(mclrForeColor)
 
                     ' -> Draw the Foreground MenuText and Shortcut Text
                     If (mi.ShowShortcut) And CBool(mi.Shortcut) Then
                         ' -> Draw the Text and TAB + SHORTCUT Text
-                        e.Graphics.DrawString(mi.Text, mFont, New SolidBrush(mclrForeColor), nx, ny, myFormat)
+                        e.Graphics.DrawString(mi.Text, mFont, brushFore, nx, ny, myFormat)
                         ' The StringFormat is shared, so Far must be set only after the item text
                         ' is drawn. With a point origin, the shortcut then ends at that x instead
                         ' of starting there.
                         myFormat.Alignment = StringAlignment.Far
-                        e.Graphics.DrawString(Me.GetMenuItemShortCut(mi), mFont, New SolidBrush(mclrForeColor), e.Bounds.Width - 18, ny, myFormat)
+                        e.Graphics.DrawString(Me.GetMenuItemShortCut(mi), mFont, brushFore, e.Bounds.Width - 18, ny, myFormat)
                     Else
                         ' -> Draw ONLY the Text
-                        e.Graphics.DrawString(mi.Text, mFont, New SolidBrush(mclrForeColor), nx, ny, myFormat)
+                        e.Graphics.DrawString(mi.Text, mFont, brushFore, nx, ny, myFormat)
                     End If
+                    brushFore.Dispose()
                 Else
                     ' -> MenuItem Disabled (Grey)
                     If (mi.ShowShortcut) And CBool(mi.Shortcut) Then

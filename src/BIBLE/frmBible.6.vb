@@ -120,6 +120,7 @@ Partial Public Class frmBible
             sBook = e.Node.Parent.Tag
             sBook = Mid(sBook, 1, InStr(sBook, "-") - 1)
             Call ShowChapter(e.Node.Tag)
+            mintPos = 0
         End If
     End Sub
 #End Region
@@ -150,6 +151,7 @@ Partial Public Class frmBible
                 '' Tamil
                 If rtfChapter.SelectionFont Is Nothing Then
                     miQuickSearch.Text = "&Quick Search on: "
+                    rtfChapter.Cursor = ptCursor
                     Exit Sub
                 End If
 

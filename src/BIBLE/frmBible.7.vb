@@ -104,20 +104,21 @@ Partial Public Class frmBible
             Dim strOneLine As New StringFormat
             Dim intY As Integer
             Dim fontTamil As Font
+            Dim brushFore As New SolidBrush(gMenuForeColor)
 
             ' The Tamil overlay is used when the chapter's current selection is in the Tamil Bible
             ' font. The quick search item shows the status bar's first panel, 90 pixels past the
             ' 23-pixel icon margin. The book item shows the long book name at that margin.
-            If rtfChapter.SelectionFont.Name = "Tamil Bible" Then
+            If rtfChapter.SelectionFont IsNot Nothing AndAlso rtfChapter.SelectionFont.Name = "Tamil Bible" Then
                 fontTamil = New Font(rtfChapter.SelectionFont.Name, 11, FontStyle.Regular)
                 If mnu Is miQuickSearch Then
                     intY = e.Bounds.Top + CInt((e.Bounds.Height - e.Graphics.MeasureString(sbrMain.Panels(0).Text, fontTamil, 1000, strOneLine).Height) / 2)
-                    e.Graphics.DrawString(sbrMain.Panels(0).Text, fontTamil, New SolidBrush(gMenuForeColor), e.Bounds.X + 23 + 90, intY, strOneLine)
+                    e.Graphics.DrawString(sbrMain.Panels(0).Text, fontTamil, brushFore, e.Bounds.X + 23 + 90, intY, strOneLine)
                 ElseIf mnu Is miQuickSearch_Book Then
                     ' This relies on ShowChapter having already set mbytBook. A value of 0 would
                     ' produce index -1.
                     intY = e.Bounds.Top + CInt((e.Bounds.Height - e.Graphics.MeasureString(gstrBooksNameLong(mbytBook - 1), fontTamil, 1000, strOneLine).Height) / 2)
-                    e.Graphics.DrawString(gstrBooksNameLong(mbytBook - 1), fontTamil, New SolidBrush(gMenuForeColor), e.Bounds.X + 23, intY, strOneLine)
+                    e.Graphics.DrawString(gstrBooksNameLong(mbytBook - 1), fontTamil, brushFore, e.Bounds.X + 23, intY, strOneLine)
                 End If
                 fontTamil.Dispose()
             Else
@@ -127,11 +128,12 @@ Partial Public Class frmBible
                     fontTamil = New Font("Tamil Bible", 12, FontStyle.Regular)
                     If mnu Is miQuickSearch_Book Then
                         intY = e.Bounds.Top + CInt((e.Bounds.Height - e.Graphics.MeasureString(gstrBooksNameLong(mbytBook - 1), fontTamil, 1000, strOneLine).Height) / 2)
-                        e.Graphics.DrawString(gstrBooksNameLong(mbytBook - 1), fontTamil, New SolidBrush(gMenuForeColor), e.Bounds.X + 23, intY, strOneLine)
+                        e.Graphics.DrawString(gstrBooksNameLong(mbytBook - 1), fontTamil, brushFore, e.Bounds.X + 23, intY, strOneLine)
                     End If
                     fontTamil.Dispose()
                 End If
             End If
+            brushFore.Dispose()
         End If
     End Sub
 
@@ -327,7 +329,7 @@ Partial Public Class frmBible
             Case gcintOneFiftyPercent
                 rtfChapter.ZoomFactor = 1.5
             Case gcintTwoHundredPercent
-                rtfChapter.ZoomFactor = 2
+                rtfChapter.ZoomFactor = 1.75
         End Select
     End Sub
 #End Region

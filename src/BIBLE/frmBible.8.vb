@@ -310,9 +310,11 @@ Partial Public Class frmBible
 
 
             LockWindowUpdate(Me.rtfChapter.Handle.ToInt32())
-            ' The highlighting below searches only from this match onward, and Find marks just the
-            ' first occurrence of each word after it.
+            ' The highlighting below searches only from this match onward, or from the start when
+            ' the verse is not in the chapter, and Find marks just the first occurrence of each word
+            ' after it.
             intPos = Me.rtfChapter.Find(strSearch, RichTextBoxFinds.NoHighlight)
+            If intPos < 0 Then intPos = 0
 
             ' Search type 3 marks the whole phrase in red; any other type splits the search on
             ' spaces and marks each word bold on yellow.

@@ -99,8 +99,9 @@ Partial Public Class frmBible
     End Sub
 
     Private Sub SearchResult()
-        ' An empty search string does nothing, and the progress bar and cursor stay untouched.
-        If Not mstrSearch = "" Then
+        ' An empty or all-space search string does nothing, and the progress bar and cursor stay
+        ' untouched.
+        If Not Trim(mstrSearch) = "" Then
             Status(True)
 
             ' Lets pending paint messages run so the progress bar appears before the blocking
@@ -145,13 +146,13 @@ Partial Public Class frmBible
                                 strWord = "'% " & Pattern(strValues(bytNumOfWord)) & "%'"
                             End If
                             If gBible = 3 Then
-                                If bytNumOfWord = 0 Then
+                                If strSQL.EndsWith("(") Then
                                     strSQL = strSQL & " (Bible_English.Scripture LIKE " & strWord & " OR Bible_Tamil.Scripture LIKE " & strWord & ")"
                                 Else
                                     strSQL = strSQL & " AND (Bible_English.Scripture LIKE " & strWord & " OR Bible_Tamil.Scripture LIKE " & strWord & ")"
                                 End If
                             Else
-                                If bytNumOfWord = 0 Then
+                                If strSQL.EndsWith("(") Then
                                     strSQL = strSQL & " Scripture LIKE " & strWord
                                 Else
                                     strSQL = strSQL & " AND Scripture LIKE " & strWord
@@ -174,13 +175,13 @@ Partial Public Class frmBible
                                 strWord = "'% " & Pattern(strValues(bytNumOfWord)) & "%'"
                             End If
                             If gBible = 3 Then
-                                If bytNumOfWord = 0 Then
+                                If strSQL.EndsWith("(") Then
                                     strSQL = strSQL & " (Bible_English.Scripture LIKE " & strWord & " OR Bible_Tamil.Scripture LIKE " & strWord & ")"
                                 Else
                                     strSQL = strSQL & " OR (Bible_English.Scripture LIKE " & strWord & " OR Bible_Tamil.Scripture LIKE " & strWord & ")"
                                 End If
                             Else
-                                If bytNumOfWord = 0 Then
+                                If strSQL.EndsWith("(") Then
                                     strSQL = strSQL & " Scripture LIKE " & strWord
                                 Else
                                     strSQL = strSQL & " OR Scripture LIKE " & strWord
@@ -214,20 +215,20 @@ Partial Public Class frmBible
             gChapterLook = bytOldChapterLook
 
             Dim oString As New StringBuilder
-            ' Highlighting edits the raw RTF markup, not just the visible text.
-            ' StringBuilder.Replace is ordinal, so only matches with the same case get marked.
+            ' Highlighting edits the text of the RTF markup, not its control words or font table.
+            ' The replacement is ordinal, so only matches with the same case get marked.
             oString.Append(rtfChapter.Rtf)
             If mbytSearchType = 3 Then
-                oString.Replace(mstrSearch, "\ulwave\b " & FixStr(mstrSearch) & "\b0\ul0 ")
+                ReplaceRtfText(oString, mstrSearch, "\ulwave\b " & FixStr(mstrSearch) & "\b0\ul0 ")
             Else
                 For bytNumOfWord = 0 To UBound(strValues)
                     If Not strValues(bytNumOfWord) = "" Then
                         ' Each word is made bold first. The wavy underline for the full search
                         ' string is applied afterwards.
-                        oString.Replace(strValues(bytNumOfWord), "\b " & FixStr(strValues(bytNumOfWord)) & "\b0 ")
+                        ReplaceRtfText(oString, strValues(bytNumOfWord), "\b " & FixStr(strValues(bytNumOfWord)) & "\b0 ")
                     End If
                 Next bytNumOfWord
-                oString.Replace(mstrSearch, "\ulwave\b " & FixStr(mstrSearch) & "\b0\ul0 ")
+                ReplaceRtfText(oString, mstrSearch, "\ulwave\b " & FixStr(mstrSearch) & "\b0\ul0 ")
             End If
 
             Application.DoEvents()

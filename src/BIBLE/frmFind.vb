@@ -129,11 +129,11 @@ Public Class frmFind
             Dim data As New System.Text.StringBuilder
             data.Append(gApp.rtfChapter.Rtf)
             If gBible = 3 Then
-                ' Every case-sensitive occurrence in the RTF string is wrapped; the trailing space
+                ' Every case-sensitive occurrence in the RTF text is wrapped; the trailing space
                 ' ends the control word.
-                data.Replace(cboFind.Text, "\highlight4" & cboFind.Text & "\highlight0 ")
+                ReplaceRtfText(data, cboFind.Text, "\highlight4" & cboFind.Text & "\highlight0 ")
             Else
-                data.Replace(cboFind.Text, "\highlight3" & cboFind.Text & "\highlight0 ")
+                ReplaceRtfText(data, cboFind.Text, "\highlight3" & cboFind.Text & "\highlight0 ")
             End If
             gApp.rtfChapter.Rtf = data.ToString()
         End If
