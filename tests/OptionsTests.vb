@@ -13,15 +13,18 @@ Public Class OptionsTests
                       strPreview = f.rtfPreview.Text
                       f.cboBible.SelectedIndex = 0
                       f.rbLong.Checked = True
+                      f.rbBCUser.Checked = True
                       f.cboMenuStyle.SelectedIndex = 2
                       f.btnOK.PerformClick()
                   End Sub)
+        InOptions(Sub(f) f.btnOK.PerformClick())
         Assert.Contains("53:5 ", strPreview)
         Ui.Run(Sub()
                    Assert.Equal(1, CInt(gBible))
                    Assert.True(gApp.miBibles_English.Checked)
                    Assert.Equal(1, CInt(gChapterLook))
                    Assert.Equal(BookStyle.bsLong, gBookStyle)
+                   Assert.Equal(1, CInt(gBookColor))
                    Assert.Equal(MenuStyle.MenuStyles.msXpOlive, gMenuStyle)
                    Assert.Equal("1", GetSetting("The Holy Bible", "General", "Bible"))
                End Sub)

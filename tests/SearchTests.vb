@@ -32,6 +32,11 @@ Public Class SearchTests
                    fSearch.rtfVerse.Select(fSearch.rtfVerse.Text.IndexOf("wise heart"), 4)
                    Assert.True(fSearch.rtfVerse.SelectionFont.Bold)
                    Assert.Contains("wise heart", fSearch.cboFind.Items.Cast(Of String)())
+                   Dim blnClickable As Boolean = True
+                   AddHandler fSearch.lblResult.TextChanged, Sub() If fSearch.lblResult.Text = "Please wait, Searching ..." Then blnClickable = fSearch.btnSearch.CanSelect
+                   fSearch.btnSearch.PerformClick()
+                   Assert.False(blnClickable)
+                   Assert.True(fSearch.btnSearch.CanSelect)
                    fSearch.btnAccept.PerformClick()
                    Assert.Equal(16, gApp.cboResult.Items.Count)
                    Assert.Equal(0, gApp.cboResult.SelectedIndex)
@@ -48,7 +53,11 @@ Public Class SearchTests
         Assert.Equal(0, Found(Search("heart wise", Function(f) f.rbPhrase)))
         Assert.Equal(0, Found(Search("ight", Function(f) f.rbAllWords)))
         Assert.True(Found(Search("ight", Function(f) f.rbAllWords, blnPartial:=True)) > Found(Search("light", Function(f) f.rbAllWords)))
-        Assert.Equal(Found(Search("wise", Function(f) f.rbAllWords)), Found(Search("wise", Function(f) f.rbAllWords, strExclude:="heart")))
+        Assert.Equal(3, Found(Search("light", Function(f) f.rbAllWords, strExclude:="morning")))
+        Assert.Equal(17, Found(Search("wise  heart ", Function(f) f.rbAnyWord)))
+        Dim fPhrase As frmSearch = Search("for the winter", Function(f) f.rbPhrase)
+        Assert.EndsWith(" 16 verses found. 16 Hits.", Ui.Get(Function() fPhrase.lblResult.Text))
+        Found(fPhrase)
         Assert.Equal(3, Found(Search("light", Function(f) f.rbAllWords, rbRange:=Function(f) f.rbNewTestament)))
         Assert.Equal(16, Found(Search("light", Function(f) f.rbAllWords, rbRange:=Function(f) f.rbOldTestament)))
     End Sub

@@ -19,7 +19,7 @@ Public Class VerseListTests
                                     If intBook > 0 Then
                                         fVerse.btnSelect.PerformClick()
                                     Else
-                                        Ui.Raise(fVerse, "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Escape)))
+                                        Ui.Invoke(fVerse.cbBook, "ProcessKeyMessage", Message.Create(fVerse.cbBook.Handle, &H102, New IntPtr(27), IntPtr.Zero))
                                     End If
                                 End Sub)
         Ui.Run(Sub() fList.btnPlus.PerformClick())

@@ -27,14 +27,14 @@ Public Class frmOptions
         ' = 1, Tamil = 2, Compare = 3. LoadParam subtracts the 1 back.
         mbytBible = CByte(cboBible.SelectedIndex + 1)
         Main.gBible = mbytBible
-        ' gBookColor 0 is the value SetBookColor reads as "Default". The colours stored with it
-        ' match the sample SetBookColor shows for that case.
+        ' gBookColor 0 is the value SetBookColor reads as "Default", and 1 the user's colours. The
+        ' colours stored with 0 match the sample SetBookColor shows for that case.
         If rbBCDefault.Checked = True Then
             Main.gBookColor = 0
             Main.gBookForeColor = Color.Black
             Main.gBookBackColor = Color.White
         Else
-            Main.gBookColor = mbytBookColor
+            Main.gBookColor = 1
             Main.gBookForeColor = mclrBookForeColor
             Main.gBookBackColor = mclrBookBackColor
         End If
@@ -403,8 +403,9 @@ Public Class frmOptions
             .Add("User")
         End With
         ' Selecting a style here fires cboMenuStyle_SelectedIndexChanged. For index 9 that pushes
-        ' the designer's swatch colours into mclsMs, because the saved colours reach the labels
-        ' only in the lines below. gMenuStyle must be 0 to 9, or SelectedIndex throws.
+        ' the designer's swatch colours into mclsMs, so the saved colours, which reach the labels
+        ' only in the lines below, are pushed again after them. gMenuStyle must be 0 to 9, or
+        ' SelectedIndex throws.
         cboMenuStyle.SelectedIndex = Main.gMenuStyle
 
         lblMenuBg.BackColor = Main.gMenuBackColor
@@ -417,6 +418,7 @@ Public Class frmOptions
         lblMenuSel.BackColor = Main.gMenuSelectColor
         chkHazy.Checked = Main.gMenuHazyIcons
         chkShadow.Checked = Main.gMenuIconShadow
+        If cboMenuStyle.SelectedIndex = 9 Then SetUserSchemes()
     End Sub
 
     Private Sub SetLocal()
@@ -445,6 +447,7 @@ Public Class frmOptions
         SetEnglishChapter()
         SetTamilChapter()
         SetLangFont()
+        rbLong.Checked = (mbsBookStyle = Main.BookStyle.bsLong)
     End Sub
 
     Private Sub SetBookColor()
@@ -458,7 +461,7 @@ Public Class frmOptions
                 .ForeColor = Color.Black
             End With
         Else
-            rbBCDefault.Checked = False
+            rbBCUser.Checked = True
             With lblBCSample
                 .BackColor = mclrBookBackColor
                 .ForeColor = mclrBookForeColor

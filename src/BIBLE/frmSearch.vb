@@ -41,7 +41,7 @@ Public Class frmSearch
             Case 3
                 ' In mode 3 the dialog's language follows the font at the main window's current
                 ' selection.
-                If gApp.rtfChapter.SelectionFont.Name = "Tamil Bible" Then
+                If gApp.rtfChapter.SelectionFont IsNot Nothing AndAlso gApp.rtfChapter.SelectionFont.Name = "Tamil Bible" Then
                     chkLanguage.Checked = True
                     chkLanguage.Text = "Tamil"
                 Else
@@ -467,6 +467,9 @@ Public Class frmSearch
         Dim timEnd As TimeSpan
         Dim timResult As TimeSpan
 
+        ' A search text of spaces only holds no word to look for.
+        If Trim(cboFind.Text) = "" Then Exit Sub
+
         timStart = Now.TimeOfDay
 
         gApp.Status(True)
@@ -496,6 +499,7 @@ Public Class frmSearch
     Private Sub SearchVerse()
         Dim strFind As String
         Dim strSql As String
+        Dim strExclude As String = ""
         Dim mintChapterCount As Integer
         Dim mintVerseCount As Integer
 
@@ -513,6 +517,9 @@ Public Class frmSearch
         Dim intCount As Integer
 
         Me.Cursor = Cursors.WaitCursor
+        ' The form takes no clicks until the results are read, so Search, the language and
+        ' closing wait for them.
+        Me.Enabled = False
         lblResult.Text = "Please wait, Searching ..."
         Application.DoEvents()
 
@@ -537,29 +544,25 @@ Public Class frmSearch
         End If
 
         '   F I L T E R    S E A R C H   S T R I N G 
+        mastrFindText = cboFind.Text
         If tbExclude.Text <> "" Then
-            ' Every occurrence of the exclude text is removed from the search string only; the
-            ' query adds no condition against it. For example, "Jesus Christ" excluding "Christ"
-            ' leaves "Jesus ", which splits into "Jesus" and "".
-            mastrFindText = Replace(cboFind.Text, tbExclude.Text, "")
-        Else
-            mastrFindText = cboFind.Text
+            ' The search string stays as typed; the query drops every verse that holds the
+            ' exclude text, which it takes as its one parameter.
+            strExclude = " AND NOT Scripture LIKE ?"
         End If
 
         '   S E T   U P   S E A R C H   S T R I N G S
-        mastrWordText = Split(mastrFindText, " ")
+        mastrWordText = mastrFindText.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
 
-        ' Splitting on single spaces keeps empty entries from double or trailing spaces, and they
-        ' are counted here: "Jesus  Christ" gives 3. An empty entry becomes LIKE '% %', or '%%'
-        ' with partial, which matches nearly every verse.
+        ' Double or trailing spaces leave no empty words: "Jesus  Christ" gives 2.
         mintWordCount = UBound(mastrWordText) + 1
         If chkLanguage.Text = "English" Then            ' English
             ' BookID values are 1-based (combo index + 1), and BETWEEN includes both ends.
             strSql = "SELECT * FROM Bible_English WHERE BookID BETWEEN " & _
-                     cboBookFrom.SelectedIndex + 1 & " AND " & cboBookTo.SelectedIndex + 1 & " AND ("
+                     cboBookFrom.SelectedIndex + 1 & " AND " & cboBookTo.SelectedIndex + 1 & strExclude & " AND ("
         Else                                            '   Tamil
             strSql = "SELECT * FROM Bible_Tamil WHERE BookID BETWEEN " & _
-                    cboBookFrom.SelectedIndex + 1 & " AND " & cboBookTo.SelectedIndex + 1 & " AND ("
+                    cboBookFrom.SelectedIndex + 1 & " AND " & cboBookTo.SelectedIndex + 1 & strExclude & " AND ("
         End If
 
         '...:::   E V A L U A T E    S E A R C H    T Y P E   :::...
@@ -622,7 +625,7 @@ Public Class frmSearch
                 strSql = strSql & ") ORDER BY ID"
 
             Case 3      '   Find phrase
-                ' Phrase search never reads cbPartial. It uses the whole filtered string with the
+                ' Phrase search never reads cbPartial. It uses the whole search string with the
                 ' same leading-space rule.
                 strFind = " Scripture LIKE '% " & Pattern(mastrFindText) & "%') ORDER BY ID"
                 strSql = strSql & strFind
@@ -637,6 +640,7 @@ Public Class frmSearch
             .CommandType = CommandType.Text
             .CommandText = strSql
             .Connection = objOleDBConn
+            If strExclude <> "" Then .Parameters.AddWithValue("Exclude", "%" & tbExclude.Text & "%")
         End With
         objOleDBDR = objOleDBComm.ExecuteReader()
         objOleDBComm.Dispose()
@@ -644,8 +648,8 @@ Public Class frmSearch
         Application.DoEvents()
 
         mintVerseCount = 0
-        ' mstrFind keeps the text as typed, before the exclude text is removed, and the
-        ' highlighter splits this one. gApp.mstrSearch gets the filtered text.
+        ' mstrFind and gApp.mstrSearch both get the text as typed; the highlighter splits
+        ' mstrFind.
         mstrFind = Me.cboFind.Text
         gApp.mstrSearch = mastrFindText
         gApp.mblnPartial = cbPartial.Checked
@@ -675,11 +679,10 @@ Public Class frmSearch
 
             lvwResult.Items.Add(mlviVerseItem)
 
-            ' Counts changes of Chapter between consecutive rows in ID order, not distinct
-            ' book/chapter pairs.
-            If CInt(objOleDBDR("Chapter")) <> intCount Then
+            ' Counts changes of book and chapter between consecutive rows in ID order.
+            If CInt(objOleDBDR("BookId")) * 1000 + CInt(objOleDBDR("Chapter")) <> intCount Then
                 mintChapterCount = mintChapterCount + 1
-                intCount = CInt(objOleDBDR("Chapter"))
+                intCount = CInt(objOleDBDR("BookId")) * 1000 + CInt(objOleDBDR("Chapter"))
             End If
 
             Call FindCount(objOleDBDR("Scripture").ToString, mastrWordText)
@@ -692,6 +695,7 @@ Public Class frmSearch
         objOleDBDR.Close()
         objOleDBDR = Nothing
         CloseConnection(objOleDBConn)
+        Me.Enabled = True
 
         If rbPhrase.Checked Then
             lblResult.Text = "From " & mintChapterCount & " Chapter(s), " & _
@@ -728,7 +732,7 @@ Public Class frmSearch
         Dim mintIndex As Byte
         Dim intPos As Integer
 
-        strFind = strText(0)
+        strFind = Join(strText, " ")
 
         Select Case gApp.mbytSearchType
             Case 1, 2

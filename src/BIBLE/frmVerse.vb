@@ -12,6 +12,8 @@ Public Class frmVerse
     Private mLang As String = "E"
 
     Private Sub frmVerse_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Escape reaches the form even while a combo box or the text box has focus.
+        Me.KeyPreview = True
         rtbVerse.SelectionIndent = 15
         ' The first line starts 15 pixels in and wrapped lines start at 5.
         rtbVerse.SelectionHangingIndent = -10

@@ -481,7 +481,7 @@ Public Class frmVerseList
             strVerIds += orRead.Item(0).ToString & ","
             intRecs += 1
         Loop
-        lblVerses.Text += " (Ref: " & intRecs.ToString & " verse(s) found.)"
+        lblVerses.Text = Split(lblVerses.Text, " (Ref: ")(0) & " (Ref: " & intRecs.ToString & " verse(s) found.)"
 
         ' OK, close the reader connection
         orRead.Close()
