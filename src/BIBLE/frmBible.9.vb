@@ -146,13 +146,13 @@ Partial Public Class frmBible
                                 strWord = "'% " & Pattern(strValues(bytNumOfWord)) & "%'"
                             End If
                             If gBible = 3 Then
-                                If strSQL.EndsWith("(") Then
+                                If Strings.Right(strSQL, 1) = "(" Then
                                     strSQL = strSQL & " (Bible_English.Scripture LIKE " & strWord & " OR Bible_Tamil.Scripture LIKE " & strWord & ")"
                                 Else
                                     strSQL = strSQL & " AND (Bible_English.Scripture LIKE " & strWord & " OR Bible_Tamil.Scripture LIKE " & strWord & ")"
                                 End If
                             Else
-                                If strSQL.EndsWith("(") Then
+                                If Strings.Right(strSQL, 1) = "(" Then
                                     strSQL = strSQL & " Scripture LIKE " & strWord
                                 Else
                                     strSQL = strSQL & " AND Scripture LIKE " & strWord
@@ -175,13 +175,13 @@ Partial Public Class frmBible
                                 strWord = "'% " & Pattern(strValues(bytNumOfWord)) & "%'"
                             End If
                             If gBible = 3 Then
-                                If strSQL.EndsWith("(") Then
+                                If Strings.Right(strSQL, 1) = "(" Then
                                     strSQL = strSQL & " (Bible_English.Scripture LIKE " & strWord & " OR Bible_Tamil.Scripture LIKE " & strWord & ")"
                                 Else
                                     strSQL = strSQL & " OR (Bible_English.Scripture LIKE " & strWord & " OR Bible_Tamil.Scripture LIKE " & strWord & ")"
                                 End If
                             Else
-                                If strSQL.EndsWith("(") Then
+                                If Strings.Right(strSQL, 1) = "(" Then
                                     strSQL = strSQL & " Scripture LIKE " & strWord
                                 Else
                                     strSQL = strSQL & " OR Scripture LIKE " & strWord
