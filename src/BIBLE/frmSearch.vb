@@ -475,7 +475,12 @@ Public Class frmSearch
         gApp.Status(True)
         Application.DoEvents()
 
-        SearchVerse()
+        Try
+            SearchVerse()
+        Finally
+            ' SearchVerse enables the form again once the results are read, or here if it fails.
+            Me.Enabled = True
+        End Try
 
         timEnd = Now.TimeOfDay
         timResult = timEnd.Subtract(timStart)
