@@ -6,6 +6,9 @@ Imports System.Text
 Imports System.Windows.Forms
 Imports RTBExVB
 Imports System.Threading
+Imports System.Timers
+Imports System.io
+Imports System.Data.OleDb
 
 Imports System.Drawing.Printing
 Imports Microsoft.VisualBasic
