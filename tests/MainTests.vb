@@ -16,7 +16,7 @@ Public Class MainTests
         Ui.Run(Sub()
                    Main.GetParameters()
                    Dim bytBible As Byte = gBible
-                   gBible = 3
+                   gBible = gcintCompare
                    gTamilForeColor = Color.FromArgb(1, 2, 3)
                    gBookStyle = BookStyle.bsLong
                    gMenuStyle = MenuStyle.MenuStyles.msUser
@@ -24,9 +24,9 @@ Public Class MainTests
                    gstrBookMarks(11) = "John-3:16"
                    Main.SaveParameters()
                    Main.SaveBookMarks()
-                   gBible = 1 : gTamilForeColor = Color.Red : gBookStyle = BookStyle.bsNone : gMenuHazyIcons = True : gstrBookMarks(11) = ""
+                   gBible = gcintEnglish : gTamilForeColor = Color.Red : gBookStyle = BookStyle.bsNone : gMenuHazyIcons = True : gstrBookMarks(11) = ""
                    Main.GetParameters()
-                   Assert.Equal(3, CInt(gBible))
+                   Assert.Equal(gcintCompare, gBible)
                    Assert.Equal(Color.FromArgb(1, 2, 3).ToArgb(), gTamilForeColor.ToArgb())
                    Assert.Equal(BookStyle.bsLong, gBookStyle)
                    Assert.Equal(MenuStyle.MenuStyles.msUser, gMenuStyle)

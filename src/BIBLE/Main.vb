@@ -19,6 +19,10 @@ Module Main
     ''' </summary>
     Public gstrBookMarks(12) As String
     Public gBible As Byte
+    ' gBible values.
+    Public Const gcintEnglish As Byte = 1
+    Public Const gcintTamil As Byte = 2
+    Public Const gcintCompare As Byte = 3
     Public gBookColor As Byte
     Public gBookForeColor As Color
     Public gBookBackColor As Color

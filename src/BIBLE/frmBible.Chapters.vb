@@ -67,9 +67,9 @@ Partial Public Class frmBible
         Dim intVerseCount As Integer
         ' Below 3 one language is shown, Tamil when 2 and English otherwise; 3 and above reads the
         ' TScripture and EScripture columns and shows both.
-        If gBible < 3 Then
+        If gBible < gcintCompare Then
             Dim strFonts, strFontStart, strFontEnd As String
-            If gBible = 2 Then
+            If gBible = gcintTamil Then
                 strFonts = "{\f0\fnil\fprq2\fcharset0 " & gTamilFont & ";}"
                 strFontStart = GetRTFColor(gTamilNumberColor)
                 strFontEnd = GetRTFColor(gTamilForeColor)

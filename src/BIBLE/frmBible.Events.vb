@@ -12,10 +12,6 @@ Partial Public Class frmBible
     Inherits System.Windows.Forms.Form
 
 #Region " Variables "
-    ' gBible values.
-    Private Const gcintEnglish As Byte = 1
-    Private Const gcintTamil As Byte = 2
-    Private Const gcintCompare As Byte = 3
     ' Positions in the zoom list that FillZoom builds.
     Private Const gcintFiftyPercent As Integer = 0
     Private Const gcintSeventyFivePercent As Integer = 1
@@ -75,7 +71,7 @@ Partial Public Class frmBible
 
 #Region " Bible Menu "
     Private Sub miBibles_Tamil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miBibles_Tamil.Click
-        gBible = 2
+        gBible = gcintTamil
         miBibles_Tamil.Checked = True
         miBibles_English.Checked = False
         miBibles_Compare.Checked = False
@@ -90,7 +86,7 @@ Partial Public Class frmBible
     End Sub
 
     Private Sub miBibles_English_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miBibles_English.Click
-        gBible = 1
+        gBible = gcintEnglish
         miBibles_Tamil.Checked = False
         miBibles_English.Checked = True
         miBibles_Compare.Checked = False
@@ -101,7 +97,7 @@ Partial Public Class frmBible
     End Sub
 
     Private Sub miBibles_Compare_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miBibles_Compare.Click
-        gBible = 3
+        gBible = gcintCompare
         miBibles_Tamil.Checked = False
         miBibles_English.Checked = False
         miBibles_Compare.Checked = True
@@ -142,7 +138,7 @@ Partial Public Class frmBible
             ' Setting the Menu Tamil or English
             ptCursor = rtfChapter.Cursor
             rtfChapter.Cursor = Cursors.Arrow
-            If gBible = 1 Then
+            If gBible = gcintEnglish Then
                 ' English
                 miQuickSearch.Text = "&Quick Search on: " & sbrMain.Panels(0).Text
                 ' mbytBook is 1-based and the names array is 0-based, so book 1 reads entry 0.
@@ -339,13 +335,13 @@ Partial Public Class frmBible
         fntBookChapter = New Font("Arial", 10, FontStyle.Regular)
 
         Select Case gBible
-            Case 1
+            Case gcintEnglish
                 sbkChapter = sbrMain.Panels(1).ToolTipText
                 fntBookChapterBig = New Font("Times New Roman", 14, FontStyle.Regular)
-            Case 2
+            Case gcintTamil
                 sbkChapter = lblChapter.Text
                 fntBookChapterBig = New Font(gTamilFont, 16, FontStyle.Regular)
-            Case 3
+            Case gcintCompare
                 ' Check for Tamil Chapter
                 sbkChapter = lblChapter.Text
                 fntBookChapterBig = New Font(gTamilFont, 16, FontStyle.Regular)
@@ -538,15 +534,15 @@ Partial Public Class frmBible
         ' The Options dialog shares gBible, so the menu checks are set again from it after the
         ' dialog closes.
         Select Case gBible
-            Case 1
+            Case gcintEnglish
                 miBibles_English.Checked = True
                 miBibles_Tamil.Checked = False
                 miBibles_Compare.Checked = False
-            Case 2
+            Case gcintTamil
                 miBibles_English.Checked = False
                 miBibles_Tamil.Checked = True
                 miBibles_Compare.Checked = False
-            Case 3
+            Case gcintCompare
                 miBibles_English.Checked = False
                 miBibles_Tamil.Checked = False
                 miBibles_Compare.Checked = True

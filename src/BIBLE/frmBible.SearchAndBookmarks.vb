@@ -115,13 +115,13 @@ Partial Public Class frmBible
 
             Dim strSQL As String
             Select Case gBible
-                Case 1
+                Case gcintEnglish
                     strSQL = "SELECT * FROM Bible_English" & _
                                         " WHERE BookId BETWEEN " & mintBookFrom & " AND " & mintBookTo & " AND ("
-                Case 2
+                Case gcintTamil
                     strSQL = "SELECT * FROM Bible_Tamil" & _
                                         " WHERE BookId BETWEEN " & mintBookFrom & " AND " & mintBookTo & " AND ("
-                Case 3
+                Case gcintCompare
                     ' Both languages are joined on ID, so the two tables must number every verse
                     ' with the same ID.
                     strSQL = "SELECT Bible_English.ID, Bible_English.BookID, Bible_English.Chapter, Bible_English.Verse, Bible_English.Scripture AS EScripture, Bible_Tamil.Scripture AS TScripture FROM Bible_English INNER JOIN Bible_Tamil ON Bible_English.ID = Bible_Tamil.ID" & _
@@ -148,7 +148,7 @@ Partial Public Class frmBible
                                 ' matches "loved".
                                 strWord = "'% " & Pattern(strValues(bytNumOfWord)) & "%'"
                             End If
-                            If gBible = 3 Then
+                            If gBible = gcintCompare Then
                                 If Strings.Right(strSQL, 1) = "(" Then
                                     strSQL = strSQL & " (Bible_English.Scripture LIKE " & strWord & " OR Bible_Tamil.Scripture LIKE " & strWord & ")"
                                 Else
@@ -163,7 +163,7 @@ Partial Public Class frmBible
                             End If
                         End If
                     Next bytNumOfWord
-                    If gBible = 3 Then
+                    If gBible = gcintCompare Then
                         ' ORDER BY uses Bible_Tamil.ID because the join makes both IDs equal.
                         strSQL &= ") ORDER BY Bible_Tamil.ID"
                     Else
@@ -177,7 +177,7 @@ Partial Public Class frmBible
                             Else
                                 strWord = "'% " & Pattern(strValues(bytNumOfWord)) & "%'"
                             End If
-                            If gBible = 3 Then
+                            If gBible = gcintCompare Then
                                 If Strings.Right(strSQL, 1) = "(" Then
                                     strSQL = strSQL & " (Bible_English.Scripture LIKE " & strWord & " OR Bible_Tamil.Scripture LIKE " & strWord & ")"
                                 Else
@@ -192,7 +192,7 @@ Partial Public Class frmBible
                             End If
                         End If
                     Next bytNumOfWord
-                    If gBible = 3 Then
+                    If gBible = gcintCompare Then
                         strSQL &= ") ORDER BY Bible_Tamil.ID"
                     Else
                         strSQL &= ") ORDER BY ID"
@@ -201,7 +201,7 @@ Partial Public Class frmBible
                     ' Exact mode keeps the whole phrase and doubles single quotes so it stays
                     ' inside the SQL literal.
                     strWord = "'% " & Replace(mstrSearch, "'", "''") & "%'"
-                    If gBible = 3 Then
+                    If gBible = gcintCompare Then
                         strSQL = strSQL & " (Bible_English.Scripture LIKE " & strWord & " OR Bible_Tamil.Scripture LIKE " & strWord & "))" & " ORDER BY Bible_Tamil.ID"
                     Else
                         strSQL = strSQL & " Scripture LIKE " & strWord & ") ORDER BY ID"

@@ -16,15 +16,15 @@ Public Class frmFind
     Private Sub frmFind_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         gblnFind = True
         Select Case gBible
-            Case 1
+            Case gcintEnglish
                 cboFind.Font = New Font("Georgia", 8.25, FontStyle.Regular)
                 chkLanguage.Text = "English"
 
-            Case 2
+            Case gcintTamil
                 cboFind.Font = New Font("Tamil Bible", 10.25, FontStyle.Regular)
                 chkLanguage.Text = "Tamil"
 
-            Case 3
+            Case gcintCompare
                 cboFind.Font = New Font("Tamil Bible", 10.25, FontStyle.Regular)
                 chkLanguage.Text = "Tamil"
                 chkLanguage.Enabled = True
@@ -128,7 +128,7 @@ Public Class frmFind
 
             Dim data As New System.Text.StringBuilder
             data.Append(gApp.rtfChapter.Rtf)
-            If gBible = 3 Then
+            If gBible = gcintCompare Then
                 ' Every case-sensitive occurrence in the RTF text is wrapped; the trailing space
                 ' ends the control word.
                 ReplaceRtfText(data, cboFind.Text, "\highlight4" & cboFind.Text & "\highlight0 ")

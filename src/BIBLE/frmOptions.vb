@@ -99,7 +99,7 @@ Public Class frmOptions
     ''' 2 selects "Tamil Bible" next time.
     ''' </summary>
     Private Sub btnDefault_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDefault.Click
-        Main.gBible = 2
+        Main.gBible = gcintTamil
         Main.gBookColor = 0
         Main.gBookForeColor = Color.Black
         Main.gBookBackColor = Color.White

@@ -30,15 +30,15 @@ Public Class frmSearch
 
         Select Case gBible
 
-            Case 1
+            Case gcintEnglish
                 chkLanguage.Checked = False
                 chkLanguage.Text = "English"
 
-            Case 2
+            Case gcintTamil
                 chkLanguage.Checked = True
                 chkLanguage.Text = "Tamil"
 
-            Case 3
+            Case gcintCompare
                 ' In mode 3 the dialog's language follows the font at the main window's current
                 ' selection.
                 If gApp.rtfChapter.SelectionFont IsNot Nothing AndAlso gApp.rtfChapter.SelectionFont.Name = "Tamil Bible" Then
@@ -85,19 +85,19 @@ Public Class frmSearch
 
             Select Case gBible
 
-                Case 1                              '   English
+                Case gcintEnglish
                     frmFont = New Font("Georgia", 11.25, FontStyle.Regular)
                     chkLanguage.Text = "English"
                     ' mblnLang is True for English and False for Tamil, the same as in
                     ' ChangeLanguage.
                     gApp.mblnLang = True
 
-                Case 2                              '   Tamil
+                Case gcintTamil
                     frmFont = New Font("Tamil Bible", 12.5, FontStyle.Regular)
                     chkLanguage.Text = "Tamil"
                     gApp.mblnLang = False
 
-                Case 3
+                Case gcintCompare
                     frmFont = New Font("Tamil Bible", 12.5, FontStyle.Regular)
                     chkLanguage.Text = "Tamil"
                     chkLanguage.Enabled = True
@@ -233,7 +233,7 @@ Public Class frmSearch
 
             ' SetBookNames("E") here and SetBookNames("T") after the loop are paired around the
             ' reads of gstrBooksNameShort, and must stay paired.
-            If gBible = 3 Then
+            If gBible = gcintCompare Then
                 If Me.chkLanguage.Text = "English" Then
                     SetBookNames("E")
                 End If
@@ -248,7 +248,7 @@ Public Class frmSearch
                 gApp.cboResult.Items.Add(strBook & "-" & strText)
             Next
 
-            If gBible = 3 Then
+            If gBible = gcintCompare Then
                 If Me.chkLanguage.Text = "English" Then
                     SetBookNames("T")
                 End If

@@ -37,15 +37,15 @@ Public Class frmVerseList
         ' gBible 1 and 2 lock the language to English or Tamil. Only 3 leaves the checkbox enabled
         ' for switching.
         Select Case gBible
-            Case 1
+            Case gcintEnglish
                 chkLanguage.Text = "English"
                 mstrLang = "E"
                 chkLanguage.Enabled = False
-            Case 2
+            Case gcintTamil
                 chkLanguage.Text = "Tamil"
                 mstrLang = "T"
                 chkLanguage.Enabled = False
-            Case 3
+            Case gcintCompare
                 chkLanguage.Text = "English"
                 mstrLang = "E"
         End Select
@@ -137,7 +137,7 @@ Public Class frmVerseList
             btnEdit.Enabled = True
             btnDelete.Enabled = True
             ' The language box is re-enabled only in bilingual mode.
-            If gBible = 3 Then chkLanguage.Enabled = True
+            If gBible = gcintCompare Then chkLanguage.Enabled = True
             cbVerseLists.Enabled = True
             btnOk.Enabled = True
             tbTitle.ReadOnly = True
