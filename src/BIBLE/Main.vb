@@ -131,15 +131,10 @@ Module Main
     ''' </summary>
     Public Function FixStr(ByVal strSrc As String) As String
         Dim strDest As String
-        Dim strTemp As String
 
-        strTemp = strSrc
-        strDest = ""
-        strDest = Replace(strTemp, "\", "\\")
-        strTemp = strDest
-        strDest = Replace(strTemp, "}", "\}")
-        strTemp = strDest
-        strDest = Replace(strTemp, "{", "\{")
+        strDest = Replace(strSrc, "\", "\\")
+        strDest = Replace(strDest, "}", "\}")
+        strDest = Replace(strDest, "{", "\{")
 
         FixStr = strDest
 
@@ -173,32 +168,31 @@ Module Main
     ''' </summary>
     Public Function Pattern(ByVal strSource As String) As String
         Dim scChar As String
-        Dim d, n As Integer
+        Dim n As Integer
         Dim strDest As String
-        Dim strPotion As String
-        d = Len(strSource)
-        For n = 1 To d
+        Dim strPortion As String
+        For n = 1 To Len(strSource)
             scChar = Mid(strSource, n, 1)
             Select Case scChar
                 Case "'"
-                    strPotion = "'" & scChar
+                    strPortion = "'" & scChar
                 Case "%"
-                    strPotion = "[" & scChar & "]"
+                    strPortion = "[" & scChar & "]"
                 Case "^"
-                    strPotion = "[" & scChar & "]"
+                    strPortion = "[" & scChar & "]"
                 Case "*"
-                    strPotion = "[" & scChar & "]"
+                    strPortion = "[" & scChar & "]"
                 Case "["
-                    strPotion = "[" & scChar & "]"
+                    strPortion = "[" & scChar & "]"
                 Case "-"
-                    strPotion = "[" & scChar & "]"
+                    strPortion = "[" & scChar & "]"
                 Case "?"
-                    strPotion = "[" & scChar & "]"
+                    strPortion = "[" & scChar & "]"
                 Case Else
-                    strPotion = scChar
+                    strPortion = scChar
             End Select
 
-            strDest = strDest & strPotion
+            strDest = strDest & strPortion
         Next n
 
         ' Every escape makes the result longer, so equal length means nothing was escaped. An
@@ -288,14 +282,12 @@ Module Main
         strTemp = GetSetting("The Holy Bible", "General", "TamilBackColor", ColorTranslator.ToOle(Color.White).ToString)
         TMBkClr = ColorTranslator.FromOle(CInt(strTemp))
 
-        strTemp = GetSetting("The Holy Bible", "General", "EnglishFont", "Sitka Display, Sylfaen, Georgia")
-        strEN = strTemp
+        strEN = GetSetting("The Holy Bible", "General", "EnglishFont", "Sitka Display, Sylfaen, Georgia")
 
         strTemp = GetSetting("The Holy Bible", "General", "EnglishFontSize", "13")
         bytENFsz = CByte(strTemp)
 
-        strTemp = GetSetting("The Holy Bible", "General", "TamilFont", "Tamil Bible")
-        strTM = strTemp
+        strTM = GetSetting("The Holy Bible", "General", "TamilFont", "Tamil Bible")
 
         strTemp = GetSetting("The Holy Bible", "General", "TamilFontSize", "14")
         bytTMFsz = CByte(strTemp)
@@ -344,8 +336,7 @@ Module Main
         Dim i As Integer
         For i = 0 To 11
             ' "( None )" is what an empty bookmark slot shows.
-            strTemp = GetSetting("The Holy Bible", "BookMark", "Verse" & CStr(i + 1), "( None )")
-            gstrBookMarks(i) = strTemp
+            gstrBookMarks(i) = GetSetting("The Holy Bible", "BookMark", "Verse" & CStr(i + 1), "( None )")
         Next
 
         gBible = bytBible
@@ -417,9 +408,9 @@ Module Main
     ''' GetParameters.
     ''' </summary>
     Public Sub SaveBookMarks()
-        Dim bytCount As Integer
-        For bytCount = 0 To 11
-            SaveSetting("The Holy Bible", "BookMark", "Verse" & CStr(bytCount + 1), gstrBookMarks(bytCount))
+        Dim intCount As Integer
+        For intCount = 0 To 11
+            SaveSetting("The Holy Bible", "BookMark", "Verse" & CStr(intCount + 1), gstrBookMarks(intCount))
         Next
     End Sub
 

@@ -35,66 +35,66 @@ Partial Public Class frmBible
         ' ...". Renaming a caption sends it to Case Else, where it is drawn with no icon.
         Select Case mnu.Text
             Case "&Export ..."
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(0))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(0))
             Case "Page Set&up ..."
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(1))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(1))
             Case "Print Pre&view ..."
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(2))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(2))
             Case "&Print ..."
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(3))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(3))
             Case "Cu&t"
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(4))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(4))
             Case "&Copy"
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(5))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(5))
             Case "&Paste"
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(6))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(6))
             Case "&Find ..."
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(7))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(7))
             ' The bare "Search ..." caption below shares image 8 with this one. Images 18, 20 and
             ' 21 are also each shared by more than one caption.
             Case "&Search ..."
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(8))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(8))
             Case "&Previous Book"
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(9))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(9))
             Case "&Next Book"
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(10))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(10))
             Case "Previous Chapter"
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(11))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(11))
             Case "Next Chapter"
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(12))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(12))
             Case "&Show Search Result"
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(13))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(13))
             Case "&Previous Verse in Result"
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(14))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(14))
             Case "&Next Verse in Result"
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(15))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(15))
             Case "&Help Topics ..."
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(16))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(16))
             Case "&Tamil Keyboard Layout ..."
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(17))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(17))
             Case "&Home Page ..."
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(18))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(18))
             Case "&Download Page ..."
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(18))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(18))
             Case "&Online Bible ..."
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(18))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(18))
             Case "Search ..."
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(8))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(8))
             Case "Copy Selected as Text"
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(20))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(20))
             Case "Copy Selected as Rtf"
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(20))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(20))
             Case "Copy all as Text"
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(21))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(21))
             Case "Copy all as Rtf"
-                mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(21))
+                mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(21))
             Case Else
                 ' miQuickSearch is matched by reference rather than by text, so its icon does not
                 ' depend on its caption.
                 If mnu Is miQuickSearch Then
-                    mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, imglstMenu.Images(19))
+                    mclsMenuStyle.DrawMenuItem(mnu, e, imglstMenu.Images(19))
                 Else
-                    mclsMenuStyle.DrawMenuItem(CType(sender, MenuItem), e, Nothing)
+                    mclsMenuStyle.DrawMenuItem(mnu, e, Nothing)
                 End If
         End Select
 
@@ -139,11 +139,11 @@ Partial Public Class frmBible
 
     Private Sub MeasureMenus(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles mnuFile.MeasureItem, mnuFile_Export.MeasureItem, mnuFile_Sep00.MeasureItem, mnuFile_PageSetup.MeasureItem, mnuFile_PrintPreview.MeasureItem, mnuFile_Print.MeasureItem, mnuFile_Sep01.MeasureItem, mnuFile_Exit.MeasureItem, mnuEdit.MeasureItem, mnuEdit_Cut.MeasureItem, mnuEdit_Copy.MeasureItem, mnuEdit_Paste.MeasureItem, mnuEdit_SelectAll.MeasureItem, mnuEdit_Find.MeasureItem, mnuEdit_FindNext.MeasureItem, mnuEdit_Sep00.MeasureItem, mnuEdit_Sep01.MeasureItem, mnuBible.MeasureItem, mnuBible_Search.MeasureItem, mnuBible_Bookmarks.MeasureItem, mnuView.MeasureItem, mnuView_BooksAndChapters.MeasureItem, mnuView_Sep00.MeasureItem, mnuView_CollapseAll.MeasureItem, mnuView_ExpandAll.MeasureItem, mnuView_Sep01.MeasureItem, mnuView_CollapseSelected.MeasureItem, mnuView_ExpandSelected.MeasureItem, mnuTools.MeasureItem, mnuTools_Options.MeasureItem, mnuHelp.MeasureItem, mnuHelp_HelpTopics.MeasureItem, mnuHelp_Sep00.MeasureItem, mnuHelp_About.MeasureItem, mnuBible_Sep03.MeasureItem, mnuBible_Sep00.MeasureItem, mnuBible_PreviousBook.MeasureItem, mnuBible_NextBook.MeasureItem, mnuBible_Sep01.MeasureItem, mnuBible_PreviousChapter.MeasureItem, mnuBible_NextChapter.MeasureItem, mnuBible_Sep02.MeasureItem, mnuBible_SearchResult.MeasureItem, mnuBible_SearchResult_Show.MeasureItem, mnuBible_SearchResult_Clear.MeasureItem, mnuBible_SearchResult_Sep00.MeasureItem, mnuBible_SearchResult_Previous.MeasureItem, mnuBible_SearchResult_Next.MeasureItem, mnuBible_Bookmarks_Sep00.MeasureItem, mnuBible_Bookmarks_Clear.MeasureItem, miBibles_Tamil.MeasureItem, miBibles_English.MeasureItem, miBibles_Sep.MeasureItem, miBibles_Compare.MeasureItem, mnuBible_Bookmark1.MeasureItem, mnuBible_Bookmark2.MeasureItem, mnuBible_Bookmark3.MeasureItem, mnuBible_Bookmark4.MeasureItem, mnuBible_Bookmark5.MeasureItem, mnuBible_Bookmark6.MeasureItem, mnuBible_Bookmark7.MeasureItem, mnuBible_Bookmark8.MeasureItem, mnuBible_Bookmark9.MeasureItem, mnuBible_Bookmark10.MeasureItem, mnuBible_Bookmark11.MeasureItem, mnuBible_Bookmark12.MeasureItem, mnuBible_VerseList.MeasureItem, mnuHelp_Keyboard.MeasureItem, mnuHelp_Download.MeasureItem, mnuHelp_Sep01.MeasureItem, mnuHelp_Home.MeasureItem, mnuHelp_Online.MeasureItem, miQuickSearch.MeasureItem, miQuickSearch_WholeBible.MeasureItem, miQuickSearch_OldTestament.MeasureItem, miQuickSearch_NewTestament.MeasureItem, miQuickSearch_Book.MeasureItem, miSearch.MeasureItem, miChapterSep00.MeasureItem, miCopySelectedText.MeasureItem, miCopySelectedRtf.MeasureItem, miChapterSep01.MeasureItem, miCopyAllText.MeasureItem, miCopyAllRtf.MeasureItem
         mclsMenuStyle.MeasureMenuItem(CType(sender, MenuItem), e)
-        If CType(sender, MenuItem) Is miQuickSearch Then
+        If sender Is miQuickSearch Then
             ' This adds room for the overlay text drawn by DrawMenus. Both quick search items must
             ' stay at least this much wider than MenuStyle measures them.
             e.ItemWidth += 160
-        ElseIf CType(sender, MenuItem) Is miQuickSearch_Book Then
+        ElseIf sender Is miQuickSearch_Book Then
             e.ItemWidth += 160
         End If
     End Sub

@@ -244,7 +244,7 @@ Public Class frmSearch
                 intBook = CInt(Me.lvwResult.Items(intStart).SubItems.Item(2).Text) - 1
                 strBook = gstrBooksNameShort(intBook)
                 ' Keeps the text after the first "-", so "X-3:16" gives "3:16".
-                strText = Me.lvwResult.Items(intStart).Text.Substring(CInt(Me.lvwResult.Items(intStart).Text.IndexOf("-") + 1))
+                strText = Me.lvwResult.Items(intStart).Text.Substring(Me.lvwResult.Items(intStart).Text.IndexOf("-") + 1)
                 gApp.cboResult.Items.Add(strBook & "-" & strText)
             Next
 
