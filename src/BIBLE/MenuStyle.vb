@@ -73,13 +73,13 @@ Public Class MenuStyle
             ' ************* SUB-MENU ITEMS *************
 
             ' -> Set the MenuItems background and the SideBar
-            Dim bushBack As New SolidBrush(mclrBackColor)
+            Dim brushBack As New SolidBrush(mclrBackColor)
             Dim brushBackGrad As New LinearGradientBrush(New Rectangle(myRect.X, myRect.Y, myRect.X + mintSideBarWidth, myRect.Height), mclrSideBarA, mclrSideBarB, LinearGradientMode.Horizontal)
             ' The background is filled first and the side bar is painted over it. Reversing the
             ' order would hide the bar.
-            e.Graphics.FillRectangle(bushBack, myRect)
+            e.Graphics.FillRectangle(brushBack, myRect)
             e.Graphics.FillRectangle(brushBackGrad, myRect.X, myRect.Y, myRect.X + mintSideBarWidth, myRect.Height)
-            bushBack.Dispose()
+            brushBack.Dispose()
             brushBackGrad.Dispose()
 
             ' -> Check if is a TEXT or SEPARATOR

@@ -3,10 +3,10 @@ Imports System.Drawing.Drawing2D
 Namespace Bible
 Public Class frmAbout
 
-    Private g As Graphics
-    Private r As RectangleF
-    Private i, iBug As Integer
-    Private b As Boolean
+    Private grAbout As Graphics
+    Private rcAbout As RectangleF
+    Private iInset, iBug As Integer
+    Private bShrinking As Boolean
     Private iRefresh As Integer
 
     Public Sub New()
@@ -21,11 +21,11 @@ Public Class frmAbout
 
     Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        b = True : iBug = 0 : iRefresh = 0
+        bShrinking = True : iBug = 0 : iRefresh = 0
         ' Created once and reused by every tick on the About tab. It is released in
         ' frmAbout_Closed.
-        g = pbAbout.CreateGraphics
-        g.SmoothingMode = SmoothingMode.AntiAlias
+        grAbout = pbAbout.CreateGraphics
+        grAbout.SmoothingMode = SmoothingMode.AntiAlias
 
         tbLicense.Text = "You can freely use and distribute this software." + vbCrLf + vbCrLf _
                        + "You have received freely, freely give. Matthew 10:8 [NKJV]" + vbCrLf + vbCrLf _
@@ -65,8 +65,8 @@ Public Class frmAbout
     End Sub
 
     Private Sub frmAbout_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        ' Stop the timer before disposing g, so a pending tick cannot draw on a disposed Graphics.
-        tmrAbout.Enabled = False : g.Dispose()
+        ' Stop the timer before disposing grAbout, so a pending tick cannot draw on a disposed Graphics.
+        tmrAbout.Enabled = False : grAbout.Dispose()
     End Sub
 
     ''' <summary>
@@ -117,14 +117,14 @@ Public Class frmAbout
         Select Case tabAbout.SelectedIndex
 
             Case 0
-                If b = True Then : i += 1 : Else : i -= 1 : End If
-                ' i swings between -7 and 4 and reverses at each end. Negative values draw the
-                ' picture larger than the box and positive values draw it smaller, e.g. i=4 gives
-                ' 292x192 at (4,4) and i=-7 gives 314x214 at (-7,-7).
-                If i > 3 Or i < -6 Then b = Not (b)
-                r.X = Me.ClientRectangle.X + i : r.Y = Me.ClientRectangle.Y + i
-                r.Width = pbAbout.Width - i * 2 : r.Height = pbAbout.Height - i * 2
-                g.DrawImage(pbAbout.BackgroundImage, r)
+                If bShrinking = True Then : iInset += 1 : Else : iInset -= 1 : End If
+                ' iInset swings between -7 and 4 and reverses at each end. Negative values draw the
+                ' picture larger than the box and positive values draw it smaller, e.g. iInset=4 gives
+                ' 292x192 at (4,4) and iInset=-7 gives 314x214 at (-7,-7).
+                If iInset > 3 Or iInset < -6 Then bShrinking = Not (bShrinking)
+                rcAbout.X = Me.ClientRectangle.X + iInset : rcAbout.Y = Me.ClientRectangle.Y + iInset
+                rcAbout.Width = pbAbout.Width - iInset * 2 : rcAbout.Height = pbAbout.Height - iInset * 2
+                grAbout.DrawImage(pbAbout.BackgroundImage, rcAbout)
 
             Case 1
                 lblLicense.ForeColor = Color.FromArgb(Rnd() * &HFF, Rnd() * &HFF, Rnd() * &HFF)

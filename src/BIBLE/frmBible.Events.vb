@@ -319,7 +319,7 @@ Partial Public Class frmBible
     ''' Zero-based page counter for the header number, so the first page prints as 1. It is reset
     ''' only when the last page is reached.
     ''' </summary>
-    Private c As Integer
+    Private mintPage As Integer
     ''' <summary>
     ''' Prints one page of the chapter with a logo and title header above the top margin and a
     ''' footer below the bottom margin. The body comes from rtfChapter.FormatRange, which returns
@@ -361,7 +361,7 @@ Partial Public Class frmBible
         myStringFormat.Alignment = StringAlignment.Far
         ' StringAlignment.Far makes MarginBounds.Right the right edge of the text, so the page
         ' number and the footer date end flush with the right margin.
-        e.Graphics.DrawString((c + 1).ToString(), fntBookChapter, Brushes.Black, e.MarginBounds.Right, (e.MarginBounds.Top - 40), myStringFormat)
+        e.Graphics.DrawString((mintPage + 1).ToString(), fntBookChapter, Brushes.Black, e.MarginBounds.Right, (e.MarginBounds.Top - 40), myStringFormat)
         e.Graphics.DrawLine(Pens.Gray, e.MarginBounds.Left, e.MarginBounds.Top - 20, e.MarginBounds.Right, e.MarginBounds.Top - 20)
 
         '' Print main body of the page
@@ -376,10 +376,10 @@ Partial Public Class frmBible
         '' Check for more pages
         If m_nFirstCharOnPage < rtfChapter.TextLength Then
             e.HasMorePages = True
-            c += 1
+            mintPage += 1
         Else
             e.HasMorePages = False
-            c = 0 'Reset page counter
+            mintPage = 0 'Reset page counter
         End If
 
         fntBookChapterBig.Dispose()

@@ -298,18 +298,18 @@ Public Class frmSearch
                     & "\viewkind4\uc1\pard\li100\adjustright\sb50\sl230\fs" & bytSize & "\cf1\f0 " & FixStr(lvwResult.SelectedItems(0).Text) & " \cf2\f0"
 
             strFind.Append(FixStr(lvwResult.SelectedItems(0).SubItems(1).Text))
-            Dim mstrChar1 As String
+            Dim strMarkStart As String
             Dim strText As String
-            Dim mastrChar2 As String
+            Dim strMarkEnd As String
             Dim strFindText() As String
 
 
             '   H i g h l i g h t   W o r d
-            mstrChar1 = Chr(171)
+            strMarkStart = Chr(171)
             ' Chr(171) and Chr(187) only mark the matches at first. The RTF codes replace them
             ' after every term is marked, so a later term such as "b" cannot match inside an
             ' inserted control word like \b.
-            mastrChar2 = Chr(187)
+            strMarkEnd = Chr(187)
             strFindText = Split(mstrFind, " ")
 
             Select Case gApp.mbytSearchType
@@ -317,17 +317,17 @@ Public Class frmSearch
                     For mintIndex As Byte = 0 To UBound(strFindText)
                         strText = strFindText(mintIndex)
                         If strText <> "" Then
-                            strFind.Replace(strText, mstrChar1 & FixStr(strText) & mastrChar2)
+                            strFind.Replace(strText, strMarkStart & FixStr(strText) & strMarkEnd)
                             ' StringBuilder.Replace is case-sensitive, so for English the upper,
                             ' lower and proper-case forms are marked separately. Other mixes such
                             ' as "LoRd" stay unmarked.
                             If Me.chkLanguage.Text = "English" Then
                                 strText = UCase(strFindText(mintIndex))
-                                strFind.Replace(strText, mstrChar1 & FixStr(strText) & mastrChar2)
+                                strFind.Replace(strText, strMarkStart & FixStr(strText) & strMarkEnd)
                                 strText = LCase(strFindText(mintIndex))
-                                strFind.Replace(strText, mstrChar1 & FixStr(strText) & mastrChar2)
+                                strFind.Replace(strText, strMarkStart & FixStr(strText) & strMarkEnd)
                                 strText = StrConv(strFindText(mintIndex), VbStrConv.ProperCase)
-                                strFind.Replace(strText, mstrChar1 & FixStr(strText) & mastrChar2)
+                                strFind.Replace(strText, strMarkStart & FixStr(strText) & strMarkEnd)
                             End If
                         End If
                     Next
@@ -335,21 +335,21 @@ Public Class frmSearch
                 Case 3
                     strText = mstrFind
                     If strText <> "" Then
-                        strFind.Replace(strText, mstrChar1 & FixStr(strText) & mastrChar2)
+                        strFind.Replace(strText, strMarkStart & FixStr(strText) & strMarkEnd)
                         If Me.chkLanguage.Text = "English" Then
                             strText = UCase(strText)
-                            strFind.Replace(strText, mstrChar1 & FixStr(strText) & mastrChar2)
+                            strFind.Replace(strText, strMarkStart & FixStr(strText) & strMarkEnd)
                             strText = LCase(strText)
-                            strFind.Replace(strText, mstrChar1 & FixStr(strText) & mastrChar2)
+                            strFind.Replace(strText, strMarkStart & FixStr(strText) & strMarkEnd)
                             strText = StrConv(strText, VbStrConv.ProperCase)
-                            strFind.Replace(strText, mstrChar1 & FixStr(strText) & mastrChar2)
+                            strFind.Replace(strText, strMarkStart & FixStr(strText) & strMarkEnd)
                         End If
                     End If
 
             End Select
 
-            strFind.Replace(mstrChar1, "\highlight4\b\cf3")
-            strFind.Replace(mastrChar2, "\highlight0\b0\cf2 ")
+            strFind.Replace(strMarkStart, "\highlight4\b\cf3")
+            strFind.Replace(strMarkEnd, "\highlight0\b0\cf2 ")
 
             strFind.Append("\par\pard\cf0\f0\par}")
 
