@@ -336,8 +336,7 @@ Partial Public Class frmBible
                         Me.rtfChapter.SelectionLength = strWords(intCount).Length
                         Me.rtfChapter.SelectionColor = Color.Black
                         Me.rtfChapter.SelectionBackColor = Color.Yellow
-                        Dim lfont1 As New Drawing.Font(Me.rtfChapter.SelectionFont, FontStyle.Bold)
-                        Me.rtfChapter.SelectionFont = lfont1
+                        Me.rtfChapter.SelectionFont = New Drawing.Font(Me.rtfChapter.SelectionFont, FontStyle.Bold)
                         Me.rtfChapter.SelectionBackColor = Color.Yellow
                     End If
                 Next

@@ -150,41 +150,38 @@ Public Class frmOptions
     ''' point exactly on a threshold, or at 0, matches no branch and leaves the image unchanged.
     ''' </summary>
     Private Sub tpGeneral_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tpGeneral.MouseMove
-        Dim m1, m2, m3, m4 As Integer
-        Dim intX, intY As Integer
+        Dim intX1, intX2, intY1, intY2 As Integer
 
         ' The "/" operator yields a Double that is rounded when stored into the Integer. For
         ' example, 546 / 3 gives 182 and 400 / 3 gives 133.
-        intX = Me.ClientRectangle.Width / 3
-        intY = Me.ClientRectangle.Height / 3
+        intX1 = Me.ClientRectangle.Width / 3
+        intY1 = Me.ClientRectangle.Height / 3
 
-        m1 = intX
-        m2 = intX * 2
-        m3 = intY
-        m4 = intY * 2
+        intX2 = intX1 * 2
+        intY2 = intY1 * 2
 
-        If (e.X > 0 And e.X < m1) Then
-            If (e.Y > 0 And e.Y < m3) Then
+        If (e.X > 0 And e.X < intX1) Then
+            If (e.Y > 0 And e.Y < intY1) Then
                 lblEye.ImageIndex = 7
-            ElseIf (e.Y > m3 And e.Y < m4) Then
+            ElseIf (e.Y > intY1 And e.Y < intY2) Then
                 lblEye.ImageIndex = 4
-            ElseIf (e.Y > m4) Then
+            ElseIf (e.Y > intY2) Then
                 lblEye.ImageIndex = 1
             End If
-        ElseIf (e.X > m1 And e.X < m2) Then
-            If (e.Y > 0 And e.Y < m3) Then
+        ElseIf (e.X > intX1 And e.X < intX2) Then
+            If (e.Y > 0 And e.Y < intY1) Then
                 lblEye.ImageIndex = 8
-            ElseIf (e.Y > m3 And e.Y < m4) Then
+            ElseIf (e.Y > intY1 And e.Y < intY2) Then
                 lblEye.ImageIndex = 5
-            ElseIf (e.Y > m4) Then
+            ElseIf (e.Y > intY2) Then
                 lblEye.ImageIndex = 2
             End If
-        ElseIf (e.X > m2) Then
-            If (e.Y > 0 And e.Y < m3) Then
+        ElseIf (e.X > intX2) Then
+            If (e.Y > 0 And e.Y < intY1) Then
                 lblEye.ImageIndex = 9
-            ElseIf (e.Y > m3 And e.Y < m4) Then
+            ElseIf (e.Y > intY1 And e.Y < intY2) Then
                 lblEye.ImageIndex = 6
-            ElseIf (e.Y > m4) Then
+            ElseIf (e.Y > intY2) Then
                 lblEye.ImageIndex = 3
             End If
         End If
@@ -562,8 +559,7 @@ Public Class frmOptions
 
         sb.Append(hdr)
         Dim strTam, strEng, strBSh, strBLo As String
-        Dim bookT As String
-        Dim bytC As Byte
+        Dim bytVerse As Byte
 
         ' bsNone leaves the reference empty, so the reference styles show only the verse number.
         Select Case mbsBookStyle
@@ -575,45 +571,43 @@ Public Class frmOptions
         strBSh = Main.FixStr(strBSh)
         strBLo = Main.FixStr(strBLo)
 
-        bookT = strBSh
-
         strTam = Main.FixStr("ek;Kila kPWjy;fspdpkpj;jk; mth; fhag;gl;L> ek;Kila mf;fpukq;fspdpkpj;jk; mth; nehWf;fg;gl;lhh;> ekf;Fr; rkhjhdj;ij cz;Lgz;Zk; Mf;fpid mth;Nky; te;jJ> mtUila jOk;Gfshy; FzkhfpNwhk;.")
         strEng = Main.FixStr("But he was wounded for our transgressions, he was bruised for our iniquities: the chastisement of our peace was upon him; and with his stripes we are healed.")
 
         ' The sample verse is number 5.
-        bytC = 5
+        bytVerse = 5
         Select Case mbytChapterLook
             Case 0
-                sb.Append("\cf1\f0 " & bytC.ToString & ". \cf2" & strTam & "\par")
+                sb.Append("\cf1\f0 " & bytVerse.ToString & ". \cf2" & strTam & "\par")
                 ' Three spaces match the width in characters of the "5. " prefix on the Tamil
                 ' line.
                 sb.Append(Space(3) & "\cf3\f1 " & strEng & "\par")
             Case 1
-                sb.Append("\cf1\f0 " & bookT & bytC.ToString & " \cf2" & strTam & "\par")
-                sb.Append(Space(bookT.Length) & "\cf3\f1 " & strEng & "\par")
+                sb.Append("\cf1\f0 " & strBSh & bytVerse.ToString & " \cf2" & strTam & "\par")
+                sb.Append(Space(strBSh.Length) & "\cf3\f1 " & strEng & "\par")
             Case 2
-                sb.Append("\cf1\f0 (" & bookT & bytC.ToString & ") \cf2" & strTam & "\par")
-                sb.Append(Space(bookT.Length + 1) & "\cf3\f1 " & strEng & "\par")
+                sb.Append("\cf1\f0 (" & strBSh & bytVerse.ToString & ") \cf2" & strTam & "\par")
+                sb.Append(Space(strBSh.Length + 1) & "\cf3\f1 " & strEng & "\par")
             Case 3
                 sb.Append("\cf2\f0 " & strTam & "\par")
-                sb.Append("\cf3\f1 " & strEng & "\cf1\f0  " & bookT & bytC.ToString & "\par")
+                sb.Append("\cf3\f1 " & strEng & "\cf1\f0  " & strBSh & bytVerse.ToString & "\par")
             Case 4
                 sb.Append("\cf2\f0 " & strTam & "\par")
-                sb.Append("\cf3\f1 " & strEng & "\cf1\f0  (" & bookT & bytC.ToString & ")\par")
+                sb.Append("\cf3\f1 " & strEng & "\cf1\f0  (" & strBSh & bytVerse.ToString & ")\par")
             Case 5
-                sb.Append("\cf1\f0 " & bookT & bytC.ToString & " \par " & bytC.ToString & ". \cf2 " & strTam & "\par")
+                sb.Append("\cf1\f0 " & strBSh & bytVerse.ToString & " \par " & bytVerse.ToString & ". \cf2 " & strTam & "\par")
                 sb.Append(Space(3) & "\cf3\f1 " & strEng & "\par")
             Case 6
-                sb.Append("\cf1\f0 (" & bookT & bytC.ToString & ") \par(" & bytC.ToString & ") \cf2 " & strTam & "\par")
+                sb.Append("\cf1\f0 (" & strBSh & bytVerse.ToString & ") \par(" & bytVerse.ToString & ") \cf2 " & strTam & "\par")
                 sb.Append(Space(3) & "\cf3\f1 " & strEng & "\par")
             Case 7
-                sb.Append("\cf1\f0 " & bookT & bytC.ToString & " \par(" & bytC.ToString & ") \cf2 " & strTam & "\par")
+                sb.Append("\cf1\f0 " & strBSh & bytVerse.ToString & " \par(" & bytVerse.ToString & ") \cf2 " & strTam & "\par")
                 sb.Append(Space(3) & "\cf3\f1 " & strEng & "\par")
             Case 8
-                sb.Append("\cf1\f0 " & bookT & bytC.ToString & " \par\cf2 " & strTam & "\par")
+                sb.Append("\cf1\f0 " & strBSh & bytVerse.ToString & " \par\cf2 " & strTam & "\par")
                 sb.Append("\cf3\f1 " & strEng & "\par")
             Case 9
-                sb.Append("\cf1\f0 (" & bookT & bytC.ToString & ") \par\cf2 " & strTam & "\par")
+                sb.Append("\cf1\f0 (" & strBSh & bytVerse.ToString & ") \par\cf2 " & strTam & "\par")
                 sb.Append("\cf3\f1 " & strEng & "\par")
         End Select
         ' \pard resets the indents, \cf0 returns to the automatic colour, and the final brace

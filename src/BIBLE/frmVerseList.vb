@@ -807,16 +807,16 @@ Public Class frmVerseList
             '#################################################################################
             'Step 2: Read the Verses from the database
             '#################################################################################
-            Dim f24 As Font
+            Dim fntTitle As Font
             ' Title and verse fonts. Tamil uses the "Tamil Bible" font at 22 and 12 points.
-            Dim f12 As Font
+            Dim fntVerse As Font
             If mstrLang = "E" Then
-                f24 = New Font("Cambria", 20.0!, FontStyle.Bold)
-                f12 = New System.Drawing.Font("Cambria", 12.0!, FontStyle.Regular)
+                fntTitle = New Font("Cambria", 20.0!, FontStyle.Bold)
+                fntVerse = New System.Drawing.Font("Cambria", 12.0!, FontStyle.Regular)
                 strSQL = "SELECT * FROM Bible_English WHERE ID IN (" & strVerIds & ") ORDER BY ID"
             Else
-                f24 = New Font("Tamil Bible", 22.0!, FontStyle.Bold)
-                f12 = New System.Drawing.Font("Tamil Bible", 12.0!, FontStyle.Regular)
+                fntTitle = New Font("Tamil Bible", 22.0!, FontStyle.Bold)
+                fntVerse = New System.Drawing.Font("Tamil Bible", 12.0!, FontStyle.Regular)
                 strSQL = "SELECT * FROM Bible_Tamil WHERE ID IN (" & strVerIds & ") ORDER BY ID"
             End If
 
@@ -837,7 +837,7 @@ Public Class frmVerseList
                 ' The title goes in at position 0, above the notes, centred in the large font and
                 ' followed by two line breaks.
                 .SelectionStart = 0
-                .SelectionFont = f24
+                .SelectionFont = fntTitle
                 .SelectionColor = Color.DarkGreen
                 .SelectionAlignment = HorizontalAlignment.Center
                 .SelectedText = tbTitle.Text & vbCrLf & vbCrLf
@@ -845,7 +845,7 @@ Public Class frmVerseList
                 ' The caret moves to the end so the verses come after the notes, as bulleted lines
                 ' with a hanging indent.
                 .SelectionStart = .Text.Length
-                .SelectionFont = f12
+                .SelectionFont = fntVerse
                 .SelectedText = vbCrLf & vbCrLf
                 .SelectionBullet = True
                 .SelectionIndent = 20
@@ -854,7 +854,7 @@ Public Class frmVerseList
 
             Do While orRead.Read
                 With gApp.rtfChapter
-                    .SelectionFont = f12
+                    .SelectionFont = fntVerse
                     .SelectionColor = Color.Teal
                     ' Each verse becomes one bullet: the location in teal, then the text in dark
                     ' blue.
