@@ -458,7 +458,7 @@ Public Class MenuStyle
             Dim k As Keys = CType(mi.Shortcut, Keys)
             ' Char 9 is a tab. The Shortcut value is cast to Keys so the Keys converter can name
             ' it, for example Ctrl+O.
-            r = r & Convert.ToChar(9) & TypeDescriptor.GetConverter(GetType(Keys)).ConvertToString(k)
+            r = r & vbTab & TypeDescriptor.GetConverter(GetType(Keys)).ConvertToString(k)
         End If
         Return r
     End Function

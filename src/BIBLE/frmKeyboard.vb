@@ -11,8 +11,8 @@ Public Class frmKeyboard
     End Sub
 
     Protected Overrides Sub OnKeyPress(ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        ' Chr(27) is Escape, which closes the window.
-        If e.KeyChar = Chr(27) Then
+        ' Escape closes the window.
+        If e.KeyChar = ChrW(Keys.Escape) Then
             Me.Close()
         End If
     End Sub

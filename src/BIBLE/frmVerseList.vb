@@ -175,16 +175,16 @@ Public Class frmVerseList
 
     Private Sub btnPlus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlus.Click
         If btnAdd.Text = "Update" Then
-            Dim tId As Integer
+            Dim intVerseId As Integer
             If Val(tbTitle.Tag) > 2 Then
                 Dim objVerse As New frmVerse
                 ' The verse picker opens at the bottom-right corner of btnPlus, converted to
                 ' screen coordinates.
-                objVerse.GetVerse(Me, tId, Me.PointToScreen(New Point(btnPlus.Location.X + btnPlus.Width, btnPlus.Location.Y + btnPlus.Height)), mstrLang)
+                objVerse.GetVerse(Me, intVerseId, Me.PointToScreen(New Point(btnPlus.Location.X + btnPlus.Width, btnPlus.Location.Y + btnPlus.Height)), mstrLang)
                 objVerse.Dispose()
                 objVerse = Nothing
-                ' A tId of 0 means no verse was picked, and nothing is added.
-                If tId > 0 Then AddVerse(tId)
+                ' An intVerseId of 0 means no verse was picked, and nothing is added.
+                If intVerseId > 0 Then AddVerse(intVerseId)
             End If
         End If
         lvVerse.Focus()
