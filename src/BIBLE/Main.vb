@@ -41,7 +41,7 @@ Module Main
     Public gMenuStyle As MenuStyle.MenuStyles
     Public gMenuBackColor As Color
     Public gMenuForeColor As Color
-    Public gMenuSeperatorColor As Color
+    Public gMenuSeparatorColor As Color
     Public gMenuSideBarColorA As Color
     Public gMenuSideBarColorB As Color
     Public gMenuSelectColorA As Color
@@ -358,7 +358,7 @@ Module Main
         gMenuStyle = Menu
         gMenuBackColor = MBC
         gMenuForeColor = MFC
-        gMenuSeperatorColor = MSC
+        gMenuSeparatorColor = MSC
         gMenuSideBarColorA = MSBA
         gMenuSideBarColorB = MSBB
         gMenuSelectColorA = MSA
@@ -393,7 +393,7 @@ Module Main
         SaveSetting("The Holy Bible", "General", "MenuStyle", CInt(gMenuStyle).ToString)
         SaveSetting("The Holy Bible", "Menu", "BackColor", ColorTranslator.ToOle(gMenuBackColor).ToString)
         SaveSetting("The Holy Bible", "Menu", "ForeColor", ColorTranslator.ToOle(gMenuForeColor).ToString)
-        SaveSetting("The Holy Bible", "Menu", "Separator", ColorTranslator.ToOle(gMenuSeperatorColor).ToString)
+        SaveSetting("The Holy Bible", "Menu", "Separator", ColorTranslator.ToOle(gMenuSeparatorColor).ToString)
         SaveSetting("The Holy Bible", "Menu", "SideBarA", ColorTranslator.ToOle(gMenuSideBarColorA).ToString)
         SaveSetting("The Holy Bible", "Menu", "SideBarB", ColorTranslator.ToOle(gMenuSideBarColorB).ToString)
         SaveSetting("The Holy Bible", "Menu", "SelectA", ColorTranslator.ToOle(gMenuSelectColorA).ToString)

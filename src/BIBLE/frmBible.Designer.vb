@@ -31,7 +31,7 @@ Partial Class frmBible
     Friend WithEvents mnuBible_Bookmarks_Clear As System.Windows.Forms.MenuItem
     Friend WithEvents tbrMain As System.Windows.Forms.ToolBar
     Friend WithEvents btnPreviousBook As System.Windows.Forms.ToolBarButton
-    Friend WithEvents imglstNomal As System.Windows.Forms.ImageList
+    Friend WithEvents imglstNormal As System.Windows.Forms.ImageList
     Friend WithEvents btnNextBook As System.Windows.Forms.ToolBarButton
     Friend WithEvents btnPreviousChapter As System.Windows.Forms.ToolBarButton
     Friend WithEvents btnNextChapter As System.Windows.Forms.ToolBarButton

@@ -102,7 +102,7 @@ Partial Public Class frmBible
         Me.btnVerseLists = New System.Windows.Forms.ToolBarButton
         Me.btnSep03 = New System.Windows.Forms.ToolBarButton
         Me.btnKb = New System.Windows.Forms.ToolBarButton
-        Me.imglstNomal = New System.Windows.Forms.ImageList(Me.components)
+        Me.imglstNormal = New System.Windows.Forms.ImageList(Me.components)
         Me.tmrBible = New System.Windows.Forms.Timer(Me.components)
         Me.cboResult = New System.Windows.Forms.ComboBox
         Me.lblChapter = New System.Windows.Forms.Label
@@ -659,7 +659,7 @@ Partial Public Class frmBible
         Me.tbrMain.Divider = False
         Me.tbrMain.DropDownArrows = True
         Me.tbrMain.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-        Me.tbrMain.ImageList = Me.imglstNomal
+        Me.tbrMain.ImageList = Me.imglstNormal
         Me.tbrMain.Location = New System.Drawing.Point(0, 0)
         Me.tbrMain.Name = "tbrMain"
         Me.tbrMain.ShowToolTips = True
@@ -777,21 +777,21 @@ Partial Public Class frmBible
         Me.btnKb.Name = "btnKb"
         Me.btnKb.ToolTipText = "Tamil Keyboard Layout"
         '
-        'imglstNomal
+        'imglstNormal
         '
-        Me.imglstNomal.ImageStream = CType(resources.GetObject("imglstNomal.ImageStream"), System.Windows.Forms.ImageListStreamer)
-        Me.imglstNomal.TransparentColor = System.Drawing.Color.Transparent
-        Me.imglstNomal.Images.SetKeyName(0, "arrow_left3.png")
-        Me.imglstNomal.Images.SetKeyName(1, "arrow_right3.png")
-        Me.imglstNomal.Images.SetKeyName(2, "arrow_left2.png")
-        Me.imglstNomal.Images.SetKeyName(3, "arrow_right2.png")
-        Me.imglstNomal.Images.SetKeyName(4, "Search.png")
-        Me.imglstNomal.Images.SetKeyName(5, "Report.png")
-        Me.imglstNomal.Images.SetKeyName(6, "Report.png")
-        Me.imglstNomal.Images.SetKeyName(7, "page_find.png")
-        Me.imglstNomal.Images.SetKeyName(8, "Books.png")
-        Me.imglstNomal.Images.SetKeyName(9, "verse_list.png")
-        Me.imglstNomal.Images.SetKeyName(10, "keyboard.png")
+        Me.imglstNormal.ImageStream = CType(resources.GetObject("imglstNormal.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.imglstNormal.TransparentColor = System.Drawing.Color.Transparent
+        Me.imglstNormal.Images.SetKeyName(0, "arrow_left3.png")
+        Me.imglstNormal.Images.SetKeyName(1, "arrow_right3.png")
+        Me.imglstNormal.Images.SetKeyName(2, "arrow_left2.png")
+        Me.imglstNormal.Images.SetKeyName(3, "arrow_right2.png")
+        Me.imglstNormal.Images.SetKeyName(4, "Search.png")
+        Me.imglstNormal.Images.SetKeyName(5, "Report.png")
+        Me.imglstNormal.Images.SetKeyName(6, "Report.png")
+        Me.imglstNormal.Images.SetKeyName(7, "page_find.png")
+        Me.imglstNormal.Images.SetKeyName(8, "Books.png")
+        Me.imglstNormal.Images.SetKeyName(9, "verse_list.png")
+        Me.imglstNormal.Images.SetKeyName(10, "keyboard.png")
         '
         'tmrBible
         '

@@ -19,7 +19,7 @@ Partial Public Class frmBible
             If Main.gMenuStyle = MenuStyle.MenuStyles.msUser Then
                 mclsMenuStyle.BackColor = Main.gMenuBackColor
                 mclsMenuStyle.ForeColor = Main.gMenuForeColor
-                mclsMenuStyle.SeparatorColor = Main.gMenuSeperatorColor
+                mclsMenuStyle.SeparatorColor = Main.gMenuSeparatorColor
                 mclsMenuStyle.SideBarColorA = Main.gMenuSideBarColorA
                 mclsMenuStyle.SideBarColorB = Main.gMenuSideBarColorB
                 mclsMenuStyle.SelectColorA = Main.gMenuSelectColorA

@@ -81,7 +81,7 @@ Public Class frmOptions
         ' back them.
         Main.gMenuBackColor = lblMenuBg.BackColor
         Main.gMenuForeColor = lblMenuFg.BackColor
-        Main.gMenuSeperatorColor = lblMenuSep.BackColor
+        Main.gMenuSeparatorColor = lblMenuSep.BackColor
         Main.gMenuSideBarColorA = lblMenuSbA.BackColor
         Main.gMenuSideBarColorB = lblMenuSbB.BackColor
         Main.gMenuSelectColorA = lblMenuSelA.BackColor
@@ -118,7 +118,7 @@ Public Class frmOptions
         Main.gMenuStyle = MenuStyle.MenuStyles.msNormal
         Main.gMenuBackColor = Color.White
         Main.gMenuForeColor = SystemColors.ControlText
-        Main.gMenuSeperatorColor = SystemColors.ControlDark
+        Main.gMenuSeparatorColor = SystemColors.ControlDark
         Main.gMenuSideBarColorA = SystemColors.Control
         Main.gMenuSideBarColorB = SystemColors.Control
         Main.gMenuSelectColorA = SystemColors.Window
@@ -407,7 +407,7 @@ Public Class frmOptions
 
         lblMenuBg.BackColor = Main.gMenuBackColor
         lblMenuFg.BackColor = Main.gMenuForeColor
-        lblMenuSep.BackColor = Main.gMenuSeperatorColor
+        lblMenuSep.BackColor = Main.gMenuSeparatorColor
         lblMenuSbA.BackColor = Main.gMenuSideBarColorA
         lblMenuSbB.BackColor = Main.gMenuSideBarColorB
         lblMenuSelA.BackColor = Main.gMenuSelectColorA
