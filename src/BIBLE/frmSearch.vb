@@ -77,7 +77,7 @@ Public Class frmSearch
     End Sub
 
     Private Sub frmSearch_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim frmFont As Font
+        Dim fntSearch As Font
 
         gblnSearch = True
 
@@ -86,33 +86,33 @@ Public Class frmSearch
             Select Case gBible
 
                 Case gcintEnglish
-                    frmFont = New Font("Georgia", 11.25, FontStyle.Regular)
+                    fntSearch = New Font("Georgia", 11.25, FontStyle.Regular)
                     chkLanguage.Text = "English"
                     ' mblnLang is True for English and False for Tamil, the same as in
                     ' ChangeLanguage.
                     gApp.mblnLang = True
 
                 Case gcintTamil
-                    frmFont = New Font("Tamil Bible", 12.5, FontStyle.Regular)
+                    fntSearch = New Font("Tamil Bible", 12.5, FontStyle.Regular)
                     chkLanguage.Text = "Tamil"
                     gApp.mblnLang = False
 
                 Case gcintCompare
-                    frmFont = New Font("Tamil Bible", 12.5, FontStyle.Regular)
+                    fntSearch = New Font("Tamil Bible", 12.5, FontStyle.Regular)
                     chkLanguage.Text = "Tamil"
                     chkLanguage.Enabled = True
                     gApp.mblnLang = False
 
             End Select
 
-            cboFind.Font = frmFont
-            cboBookFrom.Font = frmFont
-            cboBookTo.Font = frmFont
-            cboBook.Font = frmFont
-            lvwResult.Font = frmFont
-            rtfVerse.Font = frmFont
-            tbExclude.Font = frmFont
-            gApp.cboResult.Font = frmFont
+            cboFind.Font = fntSearch
+            cboBookFrom.Font = fntSearch
+            cboBookTo.Font = fntSearch
+            cboBook.Font = fntSearch
+            lvwResult.Font = fntSearch
+            rtfVerse.Font = fntSearch
+            tbExclude.Font = fntSearch
+            gApp.cboResult.Font = fntSearch
 
             FillCombo()
             FillFind()
@@ -314,19 +314,19 @@ Public Class frmSearch
 
             Select Case gApp.mbytSearchType
                 Case 1, 2
-                    For mintIndex As Byte = 0 To UBound(strFindText)
-                        strText = strFindText(mintIndex)
+                    For bytIndex As Byte = 0 To UBound(strFindText)
+                        strText = strFindText(bytIndex)
                         If strText <> "" Then
                             strFind.Replace(strText, strMarkStart & FixStr(strText) & strMarkEnd)
                             ' StringBuilder.Replace is case-sensitive, so for English the upper,
                             ' lower and proper-case forms are marked separately. Other mixes such
                             ' as "LoRd" stay unmarked.
                             If Me.chkLanguage.Text = "English" Then
-                                strText = UCase(strFindText(mintIndex))
+                                strText = UCase(strFindText(bytIndex))
                                 strFind.Replace(strText, strMarkStart & FixStr(strText) & strMarkEnd)
-                                strText = LCase(strFindText(mintIndex))
+                                strText = LCase(strFindText(bytIndex))
                                 strFind.Replace(strText, strMarkStart & FixStr(strText) & strMarkEnd)
-                                strText = StrConv(strFindText(mintIndex), VbStrConv.ProperCase)
+                                strText = StrConv(strFindText(bytIndex), VbStrConv.ProperCase)
                                 strFind.Replace(strText, strMarkStart & FixStr(strText) & strMarkEnd)
                             End If
                         End If
@@ -368,14 +368,14 @@ Public Class frmSearch
 
     '...:::   U S E R   D E F I N E D   :::...
     Private Sub ChangeLanguage()
-        Dim frmFont As Font
+        Dim fntSearch As Font
 
         If chkLanguage.Checked Then                 '   Tamil
-            frmFont = New Font("Tamil Bible", 11.25, FontStyle.Regular)
+            fntSearch = New Font("Tamil Bible", 11.25, FontStyle.Regular)
             chkLanguage.Text = "Tamil"
             gApp.mblnLang = False
         Else
-            frmFont = New Font("Georgia", 9.25, FontStyle.Regular)
+            fntSearch = New Font("Georgia", 9.25, FontStyle.Regular)
             chkLanguage.Text = "English"
             gApp.mblnLang = True
         End If
@@ -390,16 +390,16 @@ Public Class frmSearch
         cboFind.Text = ""
         lblResult.Text = "...::: Praise the LORD for ever and ever ... :::.."
 
-        cboFind.Font = frmFont
-        cboBookFrom.Font = frmFont
-        cboBookTo.Font = frmFont
-        cboBook.Font = frmFont
-        tbExclude.Font = frmFont
-        lvwResult.Font = frmFont
-        rtfVerse.Font = frmFont
+        cboFind.Font = fntSearch
+        cboBookFrom.Font = fntSearch
+        cboBookTo.Font = fntSearch
+        cboBook.Font = fntSearch
+        tbExclude.Font = fntSearch
+        lvwResult.Font = fntSearch
+        rtfVerse.Font = fntSearch
         ' The main window's result list takes this font as well, since accepted results are
         ' written in this language.
-        gApp.cboResult.Font = frmFont
+        gApp.cboResult.Font = fntSearch
 
         FillCombo()
         FillFind()
@@ -505,19 +505,19 @@ Public Class frmSearch
         Dim strFind As String
         Dim strSql As String
         Dim strExclude As String = ""
-        Dim mintChapterCount As Integer
-        Dim mintVerseCount As Integer
+        Dim intChapterCount As Integer
+        Dim intVerseCount As Integer
 
-        Dim mastrWordText() As String
-        Dim mastrFindText As String
-        Dim mintIndex As Byte
+        Dim astrWordText() As String
+        Dim strFindText As String
+        Dim bytIndex As Byte
 
         Dim objOleDBConn As OleDbConnection
         Dim objOleDBDR As OleDbDataReader
         Dim objOleDBComm As OleDbCommand
 
         Dim strText As String
-        Dim mlviVerseItem As ListViewItem
+        Dim lviVerseItem As ListViewItem
 
         Dim intCount As Integer
 
@@ -529,8 +529,8 @@ Public Class frmSearch
         Application.DoEvents()
 
         '   I N T I T A L I Z E
-        mintChapterCount = 0
-        mintVerseCount = 0
+        intChapterCount = 0
+        intVerseCount = 0
         mintWordCount = 0
         mintHitCount = 0
 
@@ -549,7 +549,7 @@ Public Class frmSearch
         End If
 
         '   F I L T E R    S E A R C H   S T R I N G 
-        mastrFindText = cboFind.Text
+        strFindText = cboFind.Text
         If tbExclude.Text <> "" Then
             ' The search string stays as typed; the query drops every verse that holds the
             ' exclude text, which it takes as its one parameter.
@@ -557,10 +557,10 @@ Public Class frmSearch
         End If
 
         '   S E T   U P   S E A R C H   S T R I N G S
-        mastrWordText = mastrFindText.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+        astrWordText = strFindText.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
 
         ' Double or trailing spaces leave no empty words: "Jesus  Christ" gives 2.
-        mintWordCount = UBound(mastrWordText) + 1
+        mintWordCount = UBound(astrWordText) + 1
         If chkLanguage.Text = "English" Then            ' English
             ' BookID values are 1-based (combo index + 1), and BETWEEN includes both ends.
             strSql = "SELECT * FROM Bible_English WHERE BookID BETWEEN " & _
@@ -578,23 +578,23 @@ Public Class frmSearch
 
                 If cbPartial.Checked Then
 
-                    For mintIndex = 0 To UBound(mastrWordText)
+                    For bytIndex = 0 To UBound(astrWordText)
                         ' With partial match the term may appear anywhere, even inside a word.
-                        strFind = "'%" & Pattern(mastrWordText(mintIndex)) & "%'"
+                        strFind = "'%" & Pattern(astrWordText(bytIndex)) & "%'"
 
-                        If mintIndex = 0 Then
+                        If bytIndex = 0 Then
                             strSql = strSql & " Scripture LIKE " & strFind
                         Else
                             strSql = strSql & " AND Scripture LIKE " & strFind
                         End If
                     Next
                 Else
-                    For mintIndex = 0 To UBound(mastrWordText)
+                    For bytIndex = 0 To UBound(astrWordText)
                         ' Without partial match a space must come before the term, but the end is
                         ' left open, so "love" also matches "loved".
-                        strFind = "'% " & Pattern(mastrWordText(mintIndex)) & "%'"
+                        strFind = "'% " & Pattern(astrWordText(bytIndex)) & "%'"
 
-                        If mintIndex = 0 Then
+                        If bytIndex = 0 Then
                             strSql = strSql & " Scripture LIKE " & strFind
                         Else
                             strSql = strSql & " AND Scripture LIKE " & strFind
@@ -606,20 +606,20 @@ Public Class frmSearch
             Case 2      '   Find any words
                 If cbPartial.Checked Then
 
-                    For mintIndex = 0 To UBound(mastrWordText)
-                        strFind = "'%" & Pattern(mastrWordText(mintIndex)) & "%'"
+                    For bytIndex = 0 To UBound(astrWordText)
+                        strFind = "'%" & Pattern(astrWordText(bytIndex)) & "%'"
 
-                        If mintIndex = 0 Then
+                        If bytIndex = 0 Then
                             strSql = strSql & " Scripture LIKE " & strFind
                         Else
                             strSql = strSql & " OR Scripture LIKE " & strFind
                         End If
                     Next
                 Else
-                    For mintIndex = 0 To UBound(mastrWordText)
-                        strFind = "'% " & Pattern(mastrWordText(mintIndex)) & "%'"
+                    For bytIndex = 0 To UBound(astrWordText)
+                        strFind = "'% " & Pattern(astrWordText(bytIndex)) & "%'"
 
-                        If mintIndex = 0 Then
+                        If bytIndex = 0 Then
                             strSql = strSql & " Scripture LIKE " & strFind
                         Else
                             strSql = strSql & " OR Scripture LIKE " & strFind
@@ -632,7 +632,7 @@ Public Class frmSearch
             Case 3      '   Find phrase
                 ' Phrase search never reads cbPartial. It uses the whole search string with the
                 ' same leading-space rule.
-                strFind = " Scripture LIKE '% " & Pattern(mastrFindText) & "%') ORDER BY ID"
+                strFind = " Scripture LIKE '% " & Pattern(strFindText) & "%') ORDER BY ID"
                 strSql = strSql & strFind
 
         End Select
@@ -652,11 +652,11 @@ Public Class frmSearch
 
         Application.DoEvents()
 
-        mintVerseCount = 0
+        intVerseCount = 0
         ' mstrFind and gApp.mstrSearch both get the text as typed; the highlighter splits
         ' mstrFind.
         mstrFind = Me.cboFind.Text
-        gApp.mstrSearch = mastrFindText
+        gApp.mstrSearch = strFindText
         gApp.mblnPartial = cbPartial.Checked
         gApp.mintBookFrom = cboBookFrom.SelectedIndex + 1
         gApp.mintBookTo = cboBookTo.SelectedIndex + 1
@@ -674,26 +674,26 @@ Public Class frmSearch
             strText = CStr(cboBook.Items(CInt(objOleDBDR("BookId")) - 1)) & "-" & _
                    objOleDBDR("Chapter").ToString & ":" & objOleDBDR("Verse").ToString
 
-            mlviVerseItem = New ListViewItem
-            mlviVerseItem.Text = strText
-            mlviVerseItem.Tag = objOleDBDR("Id")
-            mlviVerseItem.SubItems.Add(objOleDBDR("Scripture").ToString)
+            lviVerseItem = New ListViewItem
+            lviVerseItem.Text = strText
+            lviVerseItem.Tag = objOleDBDR("Id")
+            lviVerseItem.SubItems.Add(objOleDBDR("Scripture").ToString)
             ' The hidden third column (width 0) holds the BookId. btnAccept_Click reads it as
             ' SubItems(2) to rebuild the location from gstrBooksNameShort.
-            mlviVerseItem.SubItems.Add(objOleDBDR("BookId").ToString)
+            lviVerseItem.SubItems.Add(objOleDBDR("BookId").ToString)
 
-            lvwResult.Items.Add(mlviVerseItem)
+            lvwResult.Items.Add(lviVerseItem)
 
             ' Counts changes of book and chapter between consecutive rows in ID order.
             If CInt(objOleDBDR("BookId")) * 1000 + CInt(objOleDBDR("Chapter")) <> intCount Then
-                mintChapterCount = mintChapterCount + 1
+                intChapterCount = intChapterCount + 1
                 intCount = CInt(objOleDBDR("BookId")) * 1000 + CInt(objOleDBDR("Chapter"))
             End If
 
-            Call FindCount(objOleDBDR("Scripture").ToString, mastrWordText)
+            Call FindCount(objOleDBDR("Scripture").ToString, astrWordText)
 
             Application.DoEvents()
-            mintVerseCount = mintVerseCount + 1
+            intVerseCount = intVerseCount + 1
         Loop
         lvwResult.EndUpdate()
 
@@ -703,12 +703,12 @@ Public Class frmSearch
         Me.Enabled = True
 
         If rbPhrase.Checked Then
-            lblResult.Text = "From " & mintChapterCount & " Chapter(s), " & _
-                         mintVerseCount & " verses found. " & _
+            lblResult.Text = "From " & intChapterCount & " Chapter(s), " & _
+                         intVerseCount & " verses found. " & _
                          mintHitCount & " Hits."
         Else
-            lblResult.Text = "From " & mintChapterCount & " Chapter(s), " & _
-                         mintVerseCount & " verses found. " & _
+            lblResult.Text = "From " & intChapterCount & " Chapter(s), " & _
+                         intVerseCount & " verses found. " & _
                          mintWordCount & " word(s). " & _
                          mintHitCount & " Hits."
         End If
@@ -734,18 +734,18 @@ Public Class frmSearch
     'FindCount
     Private Sub FindCount(ByVal strScripture As String, ByVal strText() As String)
         Dim strFind As String
-        Dim mintIndex As Byte
+        Dim bytIndex As Byte
         Dim intPos As Integer
 
         strFind = Join(strText, " ")
 
         Select Case gApp.mbytSearchType
             Case 1, 2
-                For mintIndex = 0 To UBound(strText)
-                    If strText(mintIndex) <> "" Then
+                For bytIndex = 0 To UBound(strText)
+                    If strText(bytIndex) <> "" Then
                         intPos = 0
                         Do
-                            strFind = strText(mintIndex)
+                            strFind = strText(bytIndex)
                             ' CompareMethod.Text ignores case, and restarting one past the last
                             ' match counts overlaps and substrings: "aa" in "aaa" counts 2, and
                             ' "love" in "beloved" counts 1.
@@ -775,22 +775,22 @@ Public Class frmSearch
 
     'FillFind
     Private Sub FillFind()
-        Dim mintIndex As Integer
+        Dim intIndex As Integer
 
         cboFind.Items.Clear()
 
         If chkLanguage.Text = "English" Then
             If garEng.Count > 0 Then
                 garEng.Sort()
-                For mintIndex = 0 To garEng.Count - 1
-                    cboFind.Items.Add(garEng.Item(mintIndex))
+                For intIndex = 0 To garEng.Count - 1
+                    cboFind.Items.Add(garEng.Item(intIndex))
                 Next
             End If
         Else
             If garTam.Count > 0 Then
                 garTam.Sort()
-                For mintIndex = 0 To garTam.Count - 1
-                    cboFind.Items.Add(garTam.Item(mintIndex))
+                For intIndex = 0 To garTam.Count - 1
+                    cboFind.Items.Add(garTam.Item(intIndex))
                 Next
             End If
         End If
