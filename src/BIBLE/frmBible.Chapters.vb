@@ -260,7 +260,7 @@ Partial Public Class frmBible
     Public Sub ShowVerse(ByVal strVerse As String)
         Dim strFirst, strSecond, strTag, strRef As String
         Dim strSearch As String
-        Dim bytPos, bytPrevPos As Integer
+        Dim intSepPos, intPrevPos As Integer
         Dim objConn As System.Data.OleDb.OleDbConnection
         Dim objRead As System.Data.OleDb.OleDbDataReader
         Dim objCmd As System.Data.OleDb.OleDbCommand
@@ -273,12 +273,12 @@ Partial Public Class frmBible
         ' when the dash is missing or first; a colon must follow the dash.
         If strVerse.IndexOf("-") > 0 Then
             Application.DoEvents()
-            bytPos = strVerse.IndexOf("-")
-            strFirst = strVerse.Substring(0, bytPos)
-            bytPrevPos = bytPos + 1
-            bytPos = strVerse.IndexOf(":", bytPrevPos)
-            strSecond = strVerse.Substring(bytPrevPos, bytPos - bytPrevPos)
-            strSearch = strVerse.Substring(bytPos + 1)
+            intSepPos = strVerse.IndexOf("-")
+            strFirst = strVerse.Substring(0, intSepPos)
+            intPrevPos = intSepPos + 1
+            intSepPos = strVerse.IndexOf(":", intPrevPos)
+            strSecond = strVerse.Substring(intPrevPos, intSepPos - intPrevPos)
+            strSearch = strVerse.Substring(intSepPos + 1)
             strRef = "SELECT * FROM Books WHERE EName = ?" _
                 & " OR ESName = ?" _
                 & " OR TName = ?" _
@@ -399,9 +399,9 @@ Partial Public Class frmBible
 
         ' The status panel takes whatever width the other three panels and 20 px leave; it keeps
         ' its width when nothing remains.
-        Dim lngDiff As Integer = Me.ClientRectangle.Width - (Me.sbpVerse.Width + Me.sbpTime.Width + Me.sbpDate.Width + 20)
-        If lngDiff > 0 Then
-            Me.sbpStatus.Width = lngDiff
+        Dim intDiff As Integer = Me.ClientRectangle.Width - (Me.sbpVerse.Width + Me.sbpTime.Width + Me.sbpDate.Width + 20)
+        If intDiff > 0 Then
+            Me.sbpStatus.Width = intDiff
         End If
         ' The progress bar is laid over the date panel: it starts after the first three panels and
         ' is inset a few pixels.

@@ -630,7 +630,7 @@ Public Class frmVerseList
             ' Rtf property.
             .Parameters("L_Notes").Value = rtbNotes.Rtf
         End With
-        Dim lngId As Integer
+        Dim intId As Integer
         If cm.ExecuteNonQuery > 0 Then
             cm.Dispose()
             cm = New OleDbCommand
@@ -644,7 +644,7 @@ Public Class frmVerseList
             Dim orRead As OleDbDataReader
             orRead = cm.ExecuteReader
             If orRead.Read Then
-                lngId = CInt(orRead.Item(0))
+                intId = CInt(orRead.Item(0))
             End If
             ' OK, close the reader connection
             orRead.Close()
@@ -652,7 +652,7 @@ Public Class frmVerseList
         End If
         cm.Dispose()
         CloseConnection(cn)
-        AddVerses(lngId)
+        AddVerses(intId)
 
         ' Also reached from EditVerseList, hence the created/modified wording.
         MsgBox("Verse List: " & tbTitle.Text & " has been " & IIf(mstrMode = "ADD", "created", "modified").ToString & " successfully !!!", MsgBoxStyle.Information)
